@@ -1,0 +1,4 @@
+Partial Class frmOptions
+    Inherits System.Windows.Forms.Form
+
+End Class
