@@ -11,6 +11,10 @@ Public Module modDllPublics
     Public Return_Midnight_If_No_Setting As Boolean
 
     Public UTtimeArr() As Double
+    ' Refraction by day of year, read by CalcBaseTime when a special altitude is asked for.
+    Public dtRef As DataTable
+    ' The release gate: only Gate opens it.
+    Friend Password_Is_True As Boolean
 
     Public DtPrivateEvents As DataTable
     Public DtYearlyEvents As DataTable
