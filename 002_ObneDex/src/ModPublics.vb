@@ -21,6 +21,12 @@ Module ModPublics
 
     Public TextLanguage As Byte
     Public InterfaceLanguage As Byte
+    ' Values of InterfaceLanguage.
+    Public Enum Language As Byte
+        English = 0
+        Hebrew = 1
+        ARHebrew = 5
+    End Enum
 
     Public Const Mode_Zmanim As Byte = 0
 

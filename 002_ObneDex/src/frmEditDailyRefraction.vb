@@ -8,6 +8,21 @@ Friend Class frmEditDailyRefraction
         AddHandler Load, AddressOf frmEditDailyRefraction_Load
     End Sub
 
+    Private Sub frmEditDailyRefraction_Load(ByVal sender As Object, ByVal e As EventArgs)
+        ' The season points at noon, as btnSetDailyRef walks the days of 2000: 21/12 before the
+        ' year, then 21/3, 21/6, 23/9, 21/12 and 21/3 after it, the order GetPointsValues fills.
+        DatePoint(0) = #12/21/1999 12:00:00 PM#
+        DatePoint(1) = #3/21/2000 12:00:00 PM#
+        DatePoint(2) = #6/21/2000 12:00:00 PM#
+        DatePoint(3) = #9/23/2000 12:00:00 PM#
+        DatePoint(4) = #12/21/2000 12:00:00 PM#
+        DatePoint(5) = #3/21/2001 12:00:00 PM#
+        GetPointsValues()
+        cn_date.DataPropertyName = dtRef.Columns(0).ColumnName
+        Cn_Ref.DataPropertyName = dtRef.Columns(1).ColumnName
+        dg1.DataSource = dtRef
+    End Sub
+
     Private Sub btnSetDailyRef_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSetDailyRef.Click
         Dim nSeviv As Integer
         Dim d As Date = #1/1/2000 12:00:00 PM#

@@ -24,7 +24,7 @@ Partial Public Class frmMain
     Private Sub CreateYearCalendar()
         ucYearlyCal1 = New ucYearlyCal
         With ucYearlyCal1
-            .Point() = New Point(999, 999)
+            .Point = New Point(999, 999)
             .Dock = System.Windows.Forms.DockStyle.Fill
             AddHandler .CivilDate_Changed, AddressOf CivilDate_Changed_Sub
             AddHandler .uc_DoubleClick, AddressOf DoubleClick_sub
@@ -37,7 +37,7 @@ Partial Public Class frmMain
     Private Sub CreateMonthlyCalendar()
         ucMonthlyCal1 = New ucMonthlyCal_New
         With ucMonthlyCal1
-            .Point() = New Point(999, 999)
+            .Point = New Point(999, 999)
             .Dock = System.Windows.Forms.DockStyle.Fill
             AddHandler .CivilDate_Changed, AddressOf CivilDate_Changed_Sub
             AddHandler .uc_DoubleClick, AddressOf DoubleClick_sub

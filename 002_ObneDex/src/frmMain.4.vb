@@ -344,10 +344,6 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub rbnHebrw_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbnHebrw.CheckedChanged
-    End Sub
-    Private Sub rbnCivil_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbnCivil.CheckedChanged
-    End Sub
     Private Sub pctLogo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pctLogo.Click
     End Sub
     ''' <summary>

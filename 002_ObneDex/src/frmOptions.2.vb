@@ -305,7 +305,7 @@ Partial Public Class frmOptions
         frmMain.RefreshZmanim()
     End Sub
 
-    Private Sub rbnLicence_CheckedChanged(ByVal sender As System.Windows.Forms.RadioButton, ByVal e As System.EventArgs)
+    Private Sub rbnLicence_CheckedChanged(ByVal sender As System.Windows.Forms.RadioButton, ByVal e As System.EventArgs) Handles rbnFree.CheckedChanged, rbnPremium.CheckedChanged, rbnAdvance.CheckedChanged
         ' Focused limits this to user clicks, so checks set from code do not change the stage; a
         ' non-numeric Tag gives 0 through Val.
         If sender.Focused = True And sender.Checked = True Then
@@ -315,7 +315,7 @@ Partial Public Class frmOptions
         End If
     End Sub
 
-    Private Sub rbnSummer_CheckedChanged(ByVal sender As System.Windows.Forms.RadioButton, ByVal e As System.EventArgs)
+    Private Sub rbnSummer_CheckedChanged(ByVal sender As System.Windows.Forms.RadioButton, ByVal e As System.EventArgs) Handles rbnSummerAlways.CheckedChanged, rbnSummerAuto.CheckedChanged, rbnWinterAlways.CheckedChanged
         If sender.Focused = True And sender.Checked = True Then
             Dim rbnNum = Val(sender.Tag)
             frmMain.conClock = CByte(rbnNum)
@@ -603,7 +603,7 @@ Partial Public Class frmOptions
     End Sub
 
 
-    Private Sub chkDisplayYomTov_CheckedChanged(ByVal sender As System.Windows.Forms.CheckBox, ByVal e As System.EventArgs)
+    Private Sub chkDisplayYomTov_CheckedChanged(ByVal sender As System.Windows.Forms.CheckBox, ByVal e As System.EventArgs) Handles chkDisplayYomTov.CheckedChanged
         ' Focused limits saving to user clicks; the value assigned in Load is not saved again.
         If sender.Focused Then
             My.Settings.DisplayYomTov = chkDisplayYomTov.Checked

@@ -92,7 +92,6 @@ Partial Class frmOptions
     Friend WithEvents ChkShowZmanimInCalendars As System.Windows.Forms.CheckBox
     Friend WithEvents lblt1 As System.Windows.Forms.Label
     Friend WithEvents lblt4 As System.Windows.Forms.Label
-    Friend WithEvents lblDavidSofer As System.Windows.Forms.Label
     Friend WithEvents pnlSelectZmanim As System.Windows.Forms.Panel
     Friend WithEvents lblt5 As System.Windows.Forms.Label
     Friend WithEvents lblt7 As System.Windows.Forms.Label

@@ -59,7 +59,7 @@ Partial Public Class frmOptions
     Private Sub InitUcBtn(ByVal ucBtn1 As ucBtn, ByVal cnt As Control)
         With ucBtn1
             .Font = New System.Drawing.Font("Arial", 13.0!, System.Drawing.FontStyle.Regular)
-            .ForeColor = Color.White
+            .ForeColor = System.Drawing.Color.White
             .prText = cnt.Text
             ' All_Buttons_Click matches on this name, and the settings lookup finds the button by
             ' it, so it must stay unique in pnlRbnOptions.

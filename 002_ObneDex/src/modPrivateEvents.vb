@@ -331,6 +331,23 @@ Public Module modPrivateEvents
               New DataView(DtYearlyEvents, "", "HebMonth , HebDay", DataViewRowState.CurrentRows)
         End Select
     End Sub
+    ''' <summary>
+    ''' The texts of the year table's events on the given day, one a line. DvYearlyEvents is sorted
+    ''' by month and day of the calendar the table was built for.
+    ''' </summary>
+    Public Function GetPrivateMessages(ByVal SelCivilDate As Civil_Date, ByVal CalendarType As String, ByVal TP As PlaceProperties) As String
+        If DvYearlyEvents Is Nothing Then Return ""
+        Dim Key() As Object = {SelCivilDate.Month, SelCivilDate.Day}
+        If CalendarType = "Hebrew" Then
+            Dim H As Hebrew_Date = CivilDateToHebrew_Date(SelCivilDate, TP.nTimeZone)
+            Key = {H.Month, H.Day}
+        End If
+        Dim Lines As New List(Of String)
+        For Each DRV As DataRowView In DvYearlyEvents.FindRows(Key)
+            Lines.Add(DRV.Item("EventText").ToString)
+        Next
+        Return String.Join(vbCrLf, Lines)
+    End Function
     Public Sub SetStatus(ByVal selCivilDate As Civil_Date, ByVal TP As PlaceProperties, ByVal CheckTime As Boolean)
         If DtPrivateEvents Is Nothing Then Exit Sub
 

@@ -39,6 +39,14 @@ Partial Public Class ucOneDay
     Private Const lPersian As Byte = 6
 
 
+    ' Values of conPeriod, in step with DayView, WeekView and MonthView.
+    Public Enum Period As Byte
+        Daily = 0
+        Weekly = 1
+        Monthly = 2
+        Yearly = 3
+    End Enum
+
     Public dvDailyEvents As DataView
     Public SelIndex As Short
     Private myOutOfMonth As Boolean
