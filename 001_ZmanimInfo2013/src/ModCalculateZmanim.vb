@@ -405,6 +405,7 @@ Public Module ModCalculateZmanim
                 .Columns.Add("Tommorow_Is", GetType(Byte))
                 .Columns.Add("Details", GetType(String))
                 .Columns.Add("From_1_to_7", GetType(Boolean))
+                .Columns.Add("Earliest", GetType(Boolean))
                 .Columns.Add("Special_Day", GetType(Byte))
                 .Columns.Add("Text", GetType(String))
                 .Columns.Add("SubtractMinutesByPlaceDT", GetType(Boolean))
