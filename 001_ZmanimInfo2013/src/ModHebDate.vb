@@ -265,4 +265,263 @@ Public Module ModHebDate
 
 #End Region
 
+#Region "Parasha"
+
+    Private ReadOnly ParashaNames() As String = {"בראשית", "נח", "לך לך", "וירא", "חיי שרה", "תולדות", "ויצא", "וישלח", "וישב", "מקץ", "ויגש", "ויחי",
+        "שמות", "וארא", "בא", "בשלח", "יתרו", "משפטים", "תרומה", "תצוה", "כי תשא", "ויקהל", "פקודי",
+        "ויקרא", "צו", "שמיני", "תזריע", "מצורע", "אחרי מות", "קדושים", "אמור", "בהר", "בחוקותי",
+        "במדבר", "נשא", "בהעלותך", "שלח", "קרח", "חוקת", "בלק", "פנחס", "מטות", "מסעי",
+        "דברים", "ואתחנן", "עקב", "ראה", "שופטים", "כי תצא", "כי תבוא", "נצבים", "וילך", "האזינו"}
+
+    ' Portions that may be read together, by the index of the first of the pair.
+    Private Const VayakhelPekudei As Integer = 21, TazriaMetzora As Integer = 26, AchareiKedoshim As Integer = 28
+    Private Const BeharBechukotai As Integer = 31, ChukatBalak As Integer = 38, MatotMasei As Integer = 41, NitzavimVayelech As Integer = 50
+
+    ' The Shabbatot from JDN From to To that are neither Yom Tov nor Chol HaMoed.
+    Private Function FreeShabbatot(ByVal FromJdn As Integer, ByVal ToJdn As Integer, ByVal Chool As Boolean) As List(Of Integer)
+        Dim Ret As New List(Of Integer)
+        Dim J As Integer = FromJdn + (7 - WeekDayOfJdn(FromJdn)) Mod 7
+        Do While J <= ToJdn
+            Dim H As Hebrew_Date = JdnToHeb(J, 12)
+            If Not (IsYomTovDay(H.Year, H.Month, H.Day, Chool) Or IsCholHamoedDay(H.Year, H.Month, H.Day, Chool)) Then Ret.Add(J)
+            J += 7
+        Loop
+        Return Ret
+    End Function
+
+    ' Lays the portions First..Last on the Shabbatot, joining as many pairs as there are
+    ' portions more than Shabbatot, in the order of Pairs. Returns the reading of Shabbat J, or
+    ' "" when J is not one of them.
+    Private Function FitPortions(ByVal Shabbatot As List(Of Integer), ByVal First As Integer, ByVal Last As Integer, ByVal Pairs() As Integer, ByVal J As Integer) As String
+        Dim Joins As Integer = Last - First + 1 - Shabbatot.Count
+        Dim P As Integer = First
+        For Each S As Integer In Shabbatot
+            Dim i As Integer = Array.IndexOf(Pairs, P)
+            Dim Joined As Boolean = i >= 0 And i < Joins
+            If S = J Then Return ParashaNames(P) & If(Joined, "-" & ParashaNames(P + 1), "")
+            P += If(Joined, 2, 1)
+        Next
+        Return ""
+    End Function
+
+    ' The portion of Shabbat J (not a holiday) of Hebrew year Y. Anchors: Bereshit after Sukkot,
+    ' in a common year Tzav before Pesach and Bamidbar before Shavuot, Devarim before Tisha
+    ' B'Av and Nitzavim before Rosh Hashana. Nitzavim-Vayelech are joined when the next Rosh
+    ' Hashana falls on Thursday or Shabbat, which leaves a single Shabbat for Haazinu.
+    Private Function WeeklyPortion(ByVal J As Integer, ByVal Y As Short, ByVal Chool As Boolean) As String
+        Dim NY As Integer = NewYearJdn(Y)
+        If J < NY + 23 Then
+            Dim Tishrei As List(Of Integer) = FreeShabbatot(NY + 2, NY + 13, Chool)
+            If Tishrei.Count = 2 And Tishrei(0) = J Then Return ParashaNames(51)
+            Return ParashaNames(52)
+        End If
+        Dim Pesach As Integer = HebToJdn(Y, MonthOfKey(Y, 8), 15)
+        Dim Shavuot As Integer = HebToJdn(Y, MonthOfKey(Y, 10), 6)
+        Dim TishaBeav As Integer = HebToJdn(Y, MonthOfKey(Y, 12), 9)
+        Dim NextNY As Integer = NewYearJdn(Y + 1)
+        Dim R As String
+        If IsLeap(Y) Then
+            R = FitPortions(FreeShabbatot(NY + 23, TishaBeav, Chool), 0, 43, {MatotMasei, ChukatBalak}, J)
+        Else
+            R = FitPortions(FreeShabbatot(NY + 23, Pesach - 1, Chool), 0, 24, {VayakhelPekudei}, J) &
+                FitPortions(FreeShabbatot(Pesach, Shavuot - 1, Chool), 25, 33, {TazriaMetzora, AchareiKedoshim, BeharBechukotai}, J) &
+                FitPortions(FreeShabbatot(Shavuot, TishaBeav, Chool), 34, 43, {MatotMasei, ChukatBalak}, J)
+        End If
+        Dim NV As Boolean = WeekDayOfJdn(NextNY) = 5 Or WeekDayOfJdn(NextNY) = 7
+        Return R & FitPortions(FreeShabbatot(TishaBeav + 1, NextNY - 1, Chool), 44, If(NV, 51, 50), {NitzavimVayelech}, J)
+    End Function
+
+    ' The portion read on the Shabbat of H's week (H itself when it is a Shabbat). A Shabbat
+    ' that is a Yom Tov or in Chol HaMoed gives the day's name, or with NextIfChag the portion
+    ' of the next Shabbat that has one.
+    Public Function Parasha(ByVal H As Hebrew_Date, ByVal Chool As Boolean, Optional ByVal NextIfChag As Boolean = False) As String
+        Dim J As Integer = HebToJdn(H.Year, H.Month, H.Day)
+        J += 7 - WeekDayOfJdn(J)
+        Do
+            Dim S As Hebrew_Date = JdnToHeb(J, 12)
+            If Not (IsYomTovDay(S.Year, S.Month, S.Day, Chool) Or IsCholHamoedDay(S.Year, S.Month, S.Day, Chool)) Then
+                Return WeeklyPortion(J, S.Year, Chool)
+            End If
+            If Not NextIfChag Then Return FeastName(S, Chool)
+            J += 7
+        Loop
+    End Function
+
+#End Region
+
+#Region "HebDayName"
+
+    ' The day's main designation: festivals, fasts, Rosh Chodesh and the like.
+    Private Function FeastName(ByVal H As Hebrew_Date, ByVal Chool As Boolean) As String
+        Dim D As Short = H.Day
+        Dim Names As New List(Of String)
+        Select Case MonthKey(H.Year, H.Month)
+            Case 1
+                Select Case D
+                    Case 1, 2 : Names.Add("ראש השנה")
+                    Case 9 : Names.Add("ערב יום כיפור")
+                    Case 10 : Names.Add("יום כיפור")
+                    Case 14 : Names.Add("ערב סוכות")
+                    Case 15 : Names.Add("סוכות")
+                    Case 21 : Names.Add("הושענא רבה")
+                    Case 22 : Names.Add(If(Chool, "שמיני עצרת", "שמיני עצרת - שמחת תורה"))
+                    Case 23 : If Chool Then Names.Add("שמחת תורה")
+                End Select
+                If D = 16 And Chool Then Names.Add("סוכות")
+                If D <> 21 And IsCholHamoedDay(H.Year, H.Month, D, Chool) Then Names.Add("חול המועד סוכות")
+            Case 5
+                If D = 15 Then Names.Add("ט״ו בשבט")
+            Case 6
+                If D = 14 Then Names.Add("פורים קטן")
+                If D = 15 Then Names.Add("שושן פורים קטן")
+            Case 7
+                If D = 14 Then Names.Add("פורים")
+                If D = 15 Then Names.Add("שושן פורים")
+            Case 8
+                Select Case D
+                    Case 14 : Names.Add("ערב פסח")
+                    Case 15 : Names.Add("פסח")
+                    Case 21 : Names.Add("שביעי של פסח")
+                    Case 22 : If Chool Then Names.Add("אחרון של פסח")
+                End Select
+                If D = 16 And Chool Then Names.Add("פסח")
+                If IsCholHamoedDay(H.Year, H.Month, D, Chool) Then Names.Add("חול המועד פסח")
+            Case 9
+                If D = 14 Then Names.Add("פסח שני")
+                If D = 18 Then Names.Add("ל״ג בעומר")
+            Case 10
+                If D = 5 Then Names.Add("ערב שבועות")
+                If D = 6 Or (D = 7 And Chool) Then Names.Add("שבועות")
+            Case 12
+                If D = 15 Then Names.Add("ט״ו באב")
+            Case 13
+                If D = 29 Then Names.Add("ערב ראש השנה")
+        End Select
+        ' Chanukah: eight days from 25 Kislev.
+        Dim Chanuka As Integer = HebToJdn(H.Year, H.Month, D) - HebToJdn(H.Year, 3, 25)
+        If Chanuka >= 0 And Chanuka < 8 Then Names.Add("חנוכה")
+        Dim Fast As String = FastName(H.Year, H.Month, D)
+        If Fast <> "" Then Names.Add(Fast)
+        If D = 30 Then
+            Names.Add("ראש חודש " & HebMonthNameHeb(H.Year, H.Month + 1, False))
+        ElseIf D = 1 And H.Month <> 1 Then
+            Names.Add("ראש חודש " & HebMonthNameHeb(H.Year, H.Month, False))
+        End If
+        Return String.Join(", ", Names)
+    End Function
+
+    ' Well-known hilulot: month key (as MonthNames), day, name.
+    Private ReadOnly Hilulot() As String = {"2|11|רחל אמנו", "4|20|הרמב״ם", "5|4|הבבא סאלי", "7|7|משה רבנו",
+        "9|14|רבי מאיר בעל הנס", "9|18|רבי שמעון בר יוחאי", "11|15|האור החיים", "12|1|אהרן הכהן", "12|5|האר״י הקדוש"}
+
+    ' The princes of the tribes whose offerings are read on 1..12 Nisan, by tribe.
+    Private ReadOnly Nesieem() As String = {"יהודה", "יששכר", "זבולון", "ראובן", "שמעון", "גד", "אפרים", "מנשה", "בנימין", "דן", "אשר", "נפתלי"}
+
+    ' The Zionist days of the year, or "" (Yom HaShoah, Yom HaZikaron, Yom HaAtzmaut with their
+    ' moves off Friday, Shabbat and the nights after Shabbat; Yom Yerushalayim).
+    Private Function ZioniName(ByVal H As Hebrew_Date) As String
+        Dim Key As Integer = MonthKey(H.Year, H.Month)
+        Dim J As Integer = HebToJdn(H.Year, H.Month, H.Day)
+        If Key = 8 And H.Year >= 5711 Then
+            Dim Shoa As Integer = HebToJdn(H.Year, H.Month, 27)
+            If WeekDayOfJdn(Shoa) = 6 Then Shoa -= 1
+            If WeekDayOfJdn(Shoa) = 1 Then Shoa += 1
+            If J = Shoa Then Return "יום השואה"
+        End If
+        If Key = 9 And H.Year >= 5708 Then
+            Dim Atzmaut As Integer = HebToJdn(H.Year, H.Month, 5)
+            Select Case WeekDayOfJdn(Atzmaut)
+                Case 6 : Atzmaut -= 1
+                Case 7 : Atzmaut -= 2
+                Case 2 : If H.Year >= 5764 Then Atzmaut += 1
+            End Select
+            If J = Atzmaut - 1 Then Return "יום הזכרון"
+            If J = Atzmaut Then Return "יום העצמאות"
+            If H.Day = 28 And H.Year >= 5728 Then Return "יום ירושלים"
+        End If
+        Return ""
+    End Function
+
+    ' "EruvTavshilin|True|Hilulot|False|..." to a DayNamePro; "" leaves everything off.
+    Public Function StringToDayNamePro(ByVal Str As String) As DayNamePro
+        Dim P As DayNamePro
+        Dim Parts() As String = Str.Split("|"c)
+        For i As Integer = 0 To Parts.Length - 2 Step 2
+            Dim V As Boolean = Parts(i + 1).Trim.ToLower = "true"
+            Select Case Parts(i).Trim
+                Case "EruvTavshilin" : P.EruvTavshilin = V
+                Case "Hilulot" : P.Hilulot = V
+                Case "Nesieem" : P.Nesieem = V
+                Case "ShabatMevarchin" : P.ShabatMevarchin = V
+                Case "YmeRoshChodesh" : P.YmeRoshChodesh = V
+                Case "Zioni" : P.Zioni = V
+                Case "Shovavim" : P.Shovavim = V
+            End Select
+        Next
+        Return P
+    End Function
+
+    ' The day's designations joined by ", ", or "" on an ordinary day: festivals, fasts, Rosh
+    ' Chodesh, the Omer (counted "בעומר" in Nusach Ashkenaz, "לעומר" otherwise), and the groups
+    ' that DayNameProperties switches on.
+    Public Function HebDayName(ByVal H As Hebrew_Date, ByVal DayOfWeek As Short, ByVal Chool As Boolean, ByVal Nusach As String, ByVal DayNameProperties As String) As String
+        Dim Pro As DayNamePro = StringToDayNamePro(DayNameProperties)
+        Dim Names As New List(Of String)
+        Dim Feast As String = FeastName(H, Chool)
+        If Feast <> "" Then Names.Add(Feast)
+        Dim J As Integer = HebToJdn(H.Year, H.Month, H.Day)
+        Dim Key As Integer = MonthKey(H.Year, H.Month)
+
+        Dim Omer As Integer = J - HebToJdn(H.Year, MonthOfKey(H.Year, 8), 15)
+        ' Lag BaOmer already carries its count in its name.
+        If Omer >= 1 And Omer <= 49 And Omer <> 33 Then Names.Add(Gim(Omer, True) & If(Nusach = "אשכנז", " בעומר", " לעומר"))
+
+        If Pro.Zioni Then
+            Dim Z As String = ZioniName(H)
+            If Z <> "" Then Names.Add(Z)
+        End If
+        If Pro.EruvTavshilin And DayOfWeek <> 7 And Not IsYomTovDay(H.Year, H.Month, H.Day, Chool) Then
+            ' On the eve of a Yom Tov that runs into a Friday.
+            Dim N As Integer = J + 1
+            Dim NH As Hebrew_Date = JdnToHeb(N, 12)
+            Do While IsYomTovDay(NH.Year, NH.Month, NH.Day, Chool) And Not (Key = 1 And H.Day = 9)
+                If WeekDayOfJdn(N) = 6 Then Names.Add("עירוב תבשילין") : Exit Do
+                N += 1 : NH = JdnToHeb(N, 12)
+            Loop
+        End If
+        If Pro.Hilulot Then
+            For Each Row As String In Hilulot
+                Dim F() As String = Row.Split("|"c)
+                If CInt(F(0)) = Key And CInt(F(1)) = H.Day Then Names.Add("הילולת " & F(2))
+            Next
+        End If
+        If Pro.Nesieem And Key = 8 Then
+            If H.Day <= 12 Then Names.Add("נשיא שבט " & Nesieem(H.Day - 1))
+            If H.Day = 13 Then Names.Add("זאת חנוכת המזבח")
+        End If
+        If DayOfWeek = 7 And Key <> 13 Then
+            ' Shabbat Mevarchin: the Shabbat in the week before Rosh Chodesh (not before Tishrei).
+            Dim Days As Short = HebMonthDaysCount(H.Year, H.Month)
+            Dim RoshChodesh As Integer = HebToJdn(H.Year, H.Month, Days) + If(Days = 30, 0, 1)
+            If RoshChodesh - J >= 1 And RoshChodesh - J <= 7 Then
+                Dim NextMonth As String = HebMonthNameHeb(H.Year, H.Month + 1, False)
+                If Pro.ShabatMevarchin Then Names.Add("שבת מברכין חודש " & NextMonth)
+                If Pro.YmeRoshChodesh Then
+                    Dim Text As String = "ראש חודש " & NextMonth & " ביום " & WeekDayNameLang(WeekDayOfJdn(RoshChodesh), 1)
+                    If Days = 30 Then Text &= " ו" & WeekDayNameLang(WeekDayOfJdn(RoshChodesh + 1), 1)
+                    Names.Add(Text)
+                End If
+            End If
+        End If
+        If Pro.Shovavim Then
+            ' The weeks of Shemot to Mishpatim, in a leap year to Tetzaveh.
+            Dim Week As String = Parasha(H, Chool, True)
+            Dim i As Integer = Array.IndexOf(ParashaNames, Week)
+            If i >= 12 And i <= If(IsLeap(H.Year), 19, 17) Then Names.Add("שובבי״ם")
+        End If
+        Return String.Join(", ", Names)
+    End Function
+
+#End Region
+
 End Module

@@ -76,4 +76,42 @@ Public Class HebrewCalendarTests
         Assert.False(CheckTodayTomorrow(0, 6, CivilDate(2025, 1, 10, 12), False, 2))
     End Sub
 
+    <Fact>
+    Public Sub WeeklyPortions()
+        Assert.Equal("בראשית", Parasha(Heb(2024, 10, 26), False))
+        ' From a weekday: the portion of that week's Shabbat.
+        Assert.Equal("בראשית", Parasha(Heb(2024, 10, 22), True, False))
+        ' 22 Nisan 5782 fell on Shabbat: a Yom Tov abroad only, so Israel ran a week ahead.
+        Assert.Equal("אחרון של פסח", Parasha(Heb(2022, 4, 23), True))
+        Assert.Equal("אחרי מות", Parasha(Heb(2022, 4, 23), False))
+        Assert.Equal("קדושים", Parasha(Heb(2022, 4, 30), False))
+        Assert.Equal("אחרי מות", Parasha(Heb(2022, 4, 30), True))
+        Assert.Equal("מטות-מסעי", Parasha(Heb(2022, 7, 30), True))
+        Assert.Equal("מסעי", Parasha(Heb(2022, 7, 30), False))
+        ' Joined in a common year (5783), apart in a leap year (5784).
+        Assert.Equal("ויקהל-פקודי", Parasha(Heb(2023, 3, 18), False))
+        Assert.Equal("ויקהל", Parasha(Heb(2024, 3, 9), True))
+        ' Rosh Hashana 5786 on Tuesday: Nitzavim and Vayelech apart, Haazinu after Yom Kippur.
+        Assert.Equal("נצבים", Parasha(Heb(2025, 9, 20), True))
+        Assert.Equal("וילך", Parasha(Heb(2025, 9, 27), True))
+        Assert.Equal("האזינו", Parasha(Heb(2025, 10, 4), True))
+    End Sub
+
+    <Fact>
+    Public Sub DayNames()
+        Const AllOff As String = ""
+        Assert.Equal("ראש חודש חשון", HebDayName(Heb(2024, 11, 2), 7, False, "אשכנז", AllOff))
+        Assert.Equal("צום גדליה", HebDayName(Heb(2024, 10, 6), 1, False, "אשכנז", AllOff))
+        Assert.Equal("יום כיפור", HebDayName(Heb(2024, 10, 12), 7, False, "אשכנז", AllOff))
+        Assert.Equal("", HebDayName(Heb(2024, 10, 30), 4, False, "אשכנז", AllOff))
+        Assert.Equal("ל״ג בעומר", HebDayName(Heb(2025, 5, 16), 6, False, "אשכנז", AllOff))
+        Assert.Equal("ערב שבועות, מ״ט לעומר", HebDayName(Heb(2025, 6, 1), 1, False, "ספרד", AllOff))
+        ' 5785: Pesach on Sunday; Rosh Hashana 5785 Thursday-Friday needs an Eruv Tavshilin.
+        Dim Pro As String = "EruvTavshilin|True|Hilulot|True|Nesieem|False|ShabatMevarchin|True|YmeRoshChodesh|True|Zioni|True|Shovavim|False"
+        Assert.Equal("ערב ראש השנה, עירוב תבשילין", HebDayName(Heb(2024, 10, 2), 4, False, "אשכנז", Pro))
+        Assert.Equal("שבת מברכין חודש חשון, ראש חודש חשון ביום שישי ושבת", HebDayName(Heb(2024, 10, 26), 7, False, "אשכנז", Pro))
+        Assert.Equal("יום העצמאות", HebDayName(Heb(2024, 5, 14), 3, False, "אשכנז", Pro).Split(","c)(1).Trim)
+        Assert.True(StringToDayNamePro(Pro).Zioni)
+    End Sub
+
 End Class
