@@ -205,7 +205,8 @@ Public Class cContent
     ' Candle lighting (on the eve) and the end (at 8.5° below the horizon) of every Shabbat and
     ' Yom Tov of the Hebrew year, in four cities of Israel.
     Public Function Content_Shabatot_Chagim_CandlesLight_4_Cities(ByVal JD As Double, ByVal Key As Long, ByVal Lang As Byte) As DataTable
-        Dim Cities() As PlaceProperties = {City("Jerusalem", "ירושלים", 31.7683, -35.2137, 754, 40), City("Tel Aviv", "תל אביב", 32.0853, -34.7818, 20, 20), City("Haifa", "חיפה", 32.794, -34.9896, 30, 30), City("Beer Sheva", "באר שבע", 31.2518, -34.7913, 260, 20)}
+        ' Jerusalem, Tel Aviv, Haifa and Beer Sheva in the library's own places table.
+        Dim Cities() As PlaceProperties = {LocationByID(1), LocationByID(2), LocationByID(3), LocationByID(4)}
         Dim Y As Short = JdToHebDate(JD, Tz(Cities(0))).Year
         Dim Ret As New DataTable(Tx(Lang, "הדלקת נרות וצאת שבתות וחגים בארבע ערים לשנת", "Candle lighting and Shabbat end in four cities,") & " " & HebYearText(Y, Lang))
         For Each N As String In {Tx(Lang, "תאריך עברי", "Hebrew date"), Tx(Lang, "תאריך לועזי", "Civil date"), Tx(Lang, "שבת / חג", "Shabbat / Yom Tov")}
@@ -526,10 +527,6 @@ Public Class cContent
 
     Private Function TimeText(ByVal JD As Double, ByVal TP As PlaceProperties) As String
         Return JdToTime(JD, Tz(TP), "H:mm")
-    End Function
-
-    Private Function City(ByVal EngName As String, ByVal HebName As String, ByVal Latitude As Single, ByVal Longitude As Single, ByVal Height As Integer, ByVal Candles As Integer) As PlaceProperties
-        Return New PlaceProperties With {.EngName = EngName, .HebName = HebName, .sRegion = "Israel", .nLatitude = Latitude, .nLongitude = Longitude, .iHeight = Height, .nTimeZone = 2, .Candle_Light_Time = Candles}
     End Function
 
     '########################## Molad and tekufa arithmetic
