@@ -467,7 +467,8 @@ Public Class cContent
         Dim S As String = HebDayName(H, W, IsChool(TP), Nusach, "") & ""
         If W = 7 Then
             Dim Portion As String = Parasha(H, IsChool(TP)) & ""
-            If Portion <> "" Then S = Trim("פרשת " & Portion & " " & S)
+            ' On a festival Shabbat the portion is the festival's name, already in S.
+            If Portion <> "" And Not S.Contains(Portion) Then S = Trim("פרשת " & Portion & " " & S)
         End If
         Return S
     End Function
