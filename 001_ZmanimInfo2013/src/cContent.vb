@@ -268,7 +268,7 @@ Public Class cContent
             Dim P As PlaceProperties = AtDay(D, TP)
             Dim Rise As Double = CalcBaseTime(D, TempSunrise(), P)
             Dim SetT As Double = CalcBaseTime(D, TempSunset(), P)
-            Ret.Rows.Add(DateText(D, P), DayName(JdToDay(D, Tz(P)), 0), HebDateText(JdToHebDate(D, Tz(P)), 0), TimeText(CalcBaseTime(D, Dawn, P), P), TimeText(Rise, P), TimeText(CalcBaseTime(D, Midday, P), P), TimeText(SetT, P), TimeText(CalcBaseTime(D, Temp8_5(), P), P), Date.MinValue.AddMinutes(Math.Round((SetT - Rise) * 1440)).ToString("H:mm"))
+            Ret.Rows.Add(DateText(D, P), DayName(JdToDay(D, Tz(P)), 0), HebDateText(JdToHebDate(D, Tz(P)), 0), TimeText(CalcBaseTime(D, Dawn, P), P), TimeText(Rise, P), TimeText(CalcBaseTime(D, Midday, P), P), TimeText(SetT, P), TimeText(CalcBaseTime(D, Temp8_5(), P), P), LengthText(Rise, SetT))
         Next
         Return Ret
     End Function
@@ -281,34 +281,35 @@ Public Class cContent
         Ret.Columns.Add("נתון")
         Ret.Columns.Add("ערך")
         If Not Password_Is_True Then Return Ret
-        Dim JDE As Double = JD + DeltaT(JD) / 86400
         Dim Rise As Double = Set_Rise_JD(JD, TP, "Sun", -0.833, "Rising")
         Dim SetT As Double = Set_Rise_JD(JD, TP, "Sun", -0.833, "Setting")
-        Dim Sun As StarData
-        SunData(JDE, TP, Sun)
-        Dim SunRiseAz As StarData
-        SunData(Rise + DeltaT(Rise) / 86400, TP, SunRiseAz)
-        Dim SunSetAz As StarData
-        SunData(SetT + DeltaT(SetT) / 86400, TP, SunSetAz)
         Dim H As Hebrew_Date = JdToHebDate(JD, Tz(TP))
         Dim Molad As Double = PartsToJD(MoladParts(H.Year, H.Month))
         Ret.Rows.Add("יום יוליאני", JD.ToString("0.00000"))
         Ret.Rows.Add("ΔT (שניות)", DeltaT(JD).ToString("0.0"))
-        Ret.Rows.Add("אזימוט השמש", Sun.Azimuth.ToString("0.00") & "°")
+        Ret.Rows.Add("אזימוט השמש", AzimuthText(JD, TP))
         Ret.Rows.Add("תחילת דמדומים אסטרונומיים", TimeText(Set_Rise_JD(JD, TP, "Sun", -18, "Rising"), TP))
         Ret.Rows.Add("זריחה", TimeText(Rise, TP))
-        Ret.Rows.Add("אזימוט הזריחה", SunRiseAz.Azimuth.ToString("0.00") & "°")
+        Ret.Rows.Add("אזימוט הזריחה", AzimuthText(Rise, TP))
         Ret.Rows.Add("חצות היום", TimeText(Transit_JD(JD, TP, "Sun", False), TP))
         Ret.Rows.Add("שקיעה", TimeText(SetT, TP))
-        Ret.Rows.Add("אזימוט השקיעה", SunSetAz.Azimuth.ToString("0.00") & "°")
+        Ret.Rows.Add("אזימוט השקיעה", AzimuthText(SetT, TP))
         Ret.Rows.Add("סוף דמדומים אסטרונומיים", TimeText(Set_Rise_JD(JD, TP, "Sun", -18, "Setting"), TP))
-        Ret.Rows.Add("אורך היום", Date.MinValue.AddMinutes(Math.Round((SetT - Rise) * 1440)).ToString("H:mm"))
+        Ret.Rows.Add("אורך היום", LengthText(Rise, SetT))
         Ret.Rows.Add("זריחת הירח", JdToZman(JD, TP, "Astronomy/Moon Rising", 1, Nusach, "") & "")
         Ret.Rows.Add("מעבר הירח", JdToZman(JD, TP, "Astronomy/Moon Transit", 1, Nusach, "") & "")
         Ret.Rows.Add("שקיעת הירח", JdToZman(JD, TP, "Astronomy/Moon Setting", 1, Nusach, "") & "")
         Ret.Rows.Add("המולד", DateText(Molad, TP) & " " & TimeText(Molad, TP))
         Ret.Rows.Add("ימים מהמולד", (JD - Molad).ToString("0.00"))
         Return Ret
+    End Function
+
+    ' The sun's azimuth at a moment in UT, or "" for a "no event" mark.
+    Private Function AzimuthText(ByVal JD As Double, ByVal TP As PlaceProperties) As String
+        If JD > 10 ^ 9 Then Return ""
+        Dim Sun As StarData
+        SunData(JD + DeltaT(JD) / 86400, TP, Sun)
+        Return Sun.Azimuth.ToString("0.00") & "°"
     End Function
 
     ' The properties of the Hebrew year of JD.
@@ -526,8 +527,15 @@ Public Class cContent
         Return HebDateText(JdToHebDate(JD, Tz(TP)), Lang) & " - " & DateText(JD, TP)
     End Function
 
+    ' Empty for the "no event" marks of the sun's functions (10^89, 10^50).
     Private Function TimeText(ByVal JD As Double, ByVal TP As PlaceProperties) As String
+        If JD > 10 ^ 9 Then Return ""
         Return JdToTime(JD, Tz(TP), "H:mm")
+    End Function
+
+    Private Function LengthText(ByVal Rise As Double, ByVal SetT As Double) As String
+        If Rise > 10 ^ 9 Or SetT > 10 ^ 9 Then Return ""
+        Return Date.MinValue.AddMinutes(Math.Round((SetT - Rise) * 1440)).ToString("H:mm")
     End Function
 
     '########################## Molad and tekufa arithmetic
