@@ -524,4 +524,24 @@ Public Module ModHebDate
 
 #End Region
 
+    ' A moment (JD in UT) as the text a zman row shows: ViewOption is "<tab>/<option>", the tags
+    ' of FrmViewOption ("&&" kept); the texts are made in ModZmanim. -10^-18 marks a row left out
+    ' that day, and 10^50 or 10^89 an event that does not happen.
+    Public Function JdToZman(ByVal JD As Double, ByVal TP As PlaceProperties, ByVal ViewOption As String, ByVal Language As Byte, ByVal Nusach As String, ByVal Details As String) As String
+        If JD < 0 Then Return ""
+        If JD > 10 ^ 19 Then Return "--"
+        If ViewOption = "" Then ViewOption = "Time/12h Closest minute"
+        Dim Slash As Integer = ViewOption.IndexOf("/")
+        Dim Opt As String = ViewOption.Substring(Slash + 1)
+        Select Case ViewOption.Substring(0, Math.Max(Slash, 0))
+            Case "Time" : Return ZmanTime(JD, TP, Opt, Language)
+            Case "Hebrew" : Return ZmanHebrew(JD, TP, Opt, Language, Nusach, Details)
+            Case "Civil" : Return ZmanCivil(JD, TP, Opt, Language, Details)
+            Case "Limudim" : Return ZmanLimud(JD, TP, Opt, Language)
+            Case "Tokachinsky" : Return ZmanTokachinsky(JD, TP, Opt)
+            Case "Astronomy" : Return ZmanAstronomy(JD, TP, Opt, Language)
+        End Select
+        Return ""
+    End Function
+
 End Module
