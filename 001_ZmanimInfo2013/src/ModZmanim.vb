@@ -153,9 +153,11 @@ Public Module ModZmanim
         Return ZmNum(H.Day, Language) & " " & ZmHebMonth(H.Year, H.Month, Language, Details) & " " & ZmHebYear(H.Year, Language)
     End Function
 
-    ' Local date and clock time of a JD, to the closest minute.
+    ' Local date and clock time of a JD, to the closest minute, with the summer time of that
+    ' date when the clock is automatic.
     Private Function ZmWhen(ByVal JD As Double, ByVal TP As PlaceProperties) As String
-        Dim D As Civil_Date = JdToCivilDate(JD + 30 / 86400, ZmTz(TP))
+        Dim Summer As Single = If(SelDllClock = 2, AutoSummerTime(JD, TP), TP.nSummer)
+        Dim D As Civil_Date = JdToCivilDate(JD + 30 / 86400, TP.nTimeZone + Summer)
         Dim Mins As Integer = Math.Floor(D.Hours * 60)
         Return D.Day.ToString("00") & "/" & D.Month.ToString("00") & "/" & D.Year & " " & Mins \ 60 & ":" & (Mins Mod 60).ToString("00")
     End Function
