@@ -338,7 +338,7 @@ Partial Public Class frmOptions
         With My.Settings
             Select Case btn.Name
                 Case btnOpenAshkenzi.Name
-                    .ZmanimFileName = "Ashkenazi.Unizman"
+                    .ZmanimFileName = "Ashkenazi.UniZman"
                 Case btnOpenEurope.Name
                     .ZmanimFileName = "Europe.Unizman"
                 Case btnOpenLevana.Name
