@@ -445,7 +445,7 @@ Public Module ModHebDate
     ' "EruvTavshilin|True|Hilulot|False|..." to a DayNamePro; "" leaves everything off.
     Public Function StringToDayNamePro(ByVal Str As String) As DayNamePro
         Dim P As DayNamePro
-        Dim Parts() As String = Str.Split("|"c)
+        Dim Parts() As String = Split(Str, "|")
         For i As Integer = 0 To Parts.Length - 2 Step 2
             Dim V As Boolean = Parts(i + 1).Trim.ToLower = "true"
             Select Case Parts(i).Trim
