@@ -27,6 +27,15 @@ Public Module modDataGrid
         Next
     End Sub
 
+    ' Rows as high as their text. Mono does not size bound rows by itself, and draws no text in a
+    ' row lower than its lines, so each row gets a few pixels more than Mono's measure.
+    Public Sub Set_Rows_Height(ByVal dg As Windows.Forms.DataGridView)
+        dg.AutoResizeRows()
+        For Each R As Windows.Forms.DataGridViewRow In dg.Rows
+            R.Height += 4
+        Next
+    End Sub
+
     Public Sub DataGridFontSizePlus(ByVal dg As Windows.Forms.DataGridView, ByVal ViewOption As Byte)
         ChangeFontSize(dg, ViewOption, 1)
     End Sub
@@ -42,6 +51,7 @@ Public Module modDataGrid
         Dim H As Drawing.Font = If(dg.ColumnHeadersDefaultCellStyle.Font, dg.Font)
         dg.ColumnHeadersDefaultCellStyle.Font = New Drawing.Font(H.FontFamily, H.Size + Points, H.Style)
         dg.DefaultCellStyle.Font = New Drawing.Font(F.FontFamily, F.Size + Points, F.Style)
+        Set_Rows_Height(dg)
         If dg.ColumnCount > 2 Then Set_Columns_Width(dg, ViewOption)
     End Sub
 
