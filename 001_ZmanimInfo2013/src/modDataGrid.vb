@@ -27,9 +27,11 @@ Public Module modDataGrid
         Next
     End Sub
 
-    ' Rows as high as their text. Mono does not size bound rows by itself, and draws no text in a
-    ' row lower than its lines, so each row gets a few pixels more than Mono's measure.
+    ' Rows and headers as high as their text. Mono does not size them by itself, and draws no
+    ' text in a row lower than its lines, so each gets a few pixels more than Mono's measure.
     Public Sub Set_Rows_Height(ByVal dg As Windows.Forms.DataGridView)
+        dg.AutoResizeColumnHeadersHeight()
+        dg.ColumnHeadersHeight += 4
         dg.AutoResizeRows()
         For Each R As Windows.Forms.DataGridViewRow In dg.Rows
             R.Height += 4
