@@ -289,7 +289,13 @@ Public Class frmPrint
 
 
     Private Sub tsbPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPrint.Click
-        PrintDocument1.Print()
+        ' Mono's preview leaves its own controller on the document, which would only preview again.
+        PrintDocument1.PrintController = New PrintControllerWithStatusDialog(New StandardPrintController)
+        Try
+            PrintDocument1.Print()
+        Catch ex As InvalidPrinterException
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub tsbPlus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPlus.Click
