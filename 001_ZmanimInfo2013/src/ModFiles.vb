@@ -178,7 +178,8 @@ Public Module ModFiles
     End Sub
 
     ' Writes the table to an Excel file, .xls or .xlsx by the extension, on a sheet named after
-    ' the table: the column names in the first row, then one row per table row.
+    ' the table (characters a sheet name cannot hold become spaces): the column names in the first
+    ' row, then one row per table row.
     Public Sub ExportDatatableToExcelNew(ByVal FileName As String, ByVal Dt As DataTable)
         Dim Book As IWorkbook
         If Ext(FileName).ToLower = "xls" Then
@@ -186,7 +187,7 @@ Public Module ModFiles
         Else
             Book = New NPOI.XSSF.UserModel.XSSFWorkbook
         End If
-        Dim Sheet As ISheet = Book.CreateSheet(Dt.TableName)
+        Dim Sheet As ISheet = Book.CreateSheet(NPOI.SS.Util.WorkbookUtil.CreateSafeSheetName(Dt.TableName))
         Dim Head As IRow = Sheet.CreateRow(0)
         For c As Integer = 0 To Dt.Columns.Count - 1
             Head.CreateCell(c).SetCellValue(Dt.Columns(c).ColumnName)

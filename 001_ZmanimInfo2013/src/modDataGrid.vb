@@ -27,17 +27,6 @@ Public Module modDataGrid
         Next
     End Sub
 
-    ' Rows and headers as high as their text. Mono does not size them by itself, and draws no
-    ' text in a row lower than its lines, so each gets a few pixels more than Mono's measure.
-    Public Sub Set_Rows_Height(ByVal dg As Windows.Forms.DataGridView)
-        dg.AutoResizeColumnHeadersHeight()
-        dg.ColumnHeadersHeight += 4
-        dg.AutoResizeRows()
-        For Each R As Windows.Forms.DataGridViewRow In dg.Rows
-            R.Height += 4
-        Next
-    End Sub
-
     Public Sub DataGridFontSizePlus(ByVal dg As Windows.Forms.DataGridView, ByVal ViewOption As Byte)
         ChangeFontSize(dg, ViewOption, 1)
     End Sub
@@ -53,7 +42,14 @@ Public Module modDataGrid
         Dim H As Drawing.Font = If(dg.ColumnHeadersDefaultCellStyle.Font, dg.Font)
         dg.ColumnHeadersDefaultCellStyle.Font = New Drawing.Font(H.FontFamily, H.Size + Points, H.Style)
         dg.DefaultCellStyle.Font = New Drawing.Font(F.FontFamily, F.Size + Points, F.Style)
-        Set_Rows_Height(dg)
+        ' Rows and headers as high as the new font. Mono does not resize them by itself, and draws
+        ' no text in a row lower than its lines, so each gets a few pixels more than Mono's measure.
+        dg.AutoResizeColumnHeadersHeight()
+        dg.ColumnHeadersHeight += 4
+        dg.AutoResizeRows()
+        For Each R As Windows.Forms.DataGridViewRow In dg.Rows
+            R.Height += 4
+        Next
         If dg.ColumnCount > 2 Then Set_Columns_Width(dg, ViewOption)
     End Sub
 

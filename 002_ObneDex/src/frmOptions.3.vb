@@ -263,7 +263,7 @@ Partial Public Class frmOptions
                         str_File = str_File.Replace("^^", "")
                         SaveUnicodeTextFile(lblFileName.Text, str_File)
 
-                    Case "xls"
+                    Case "xls", "xlsx"
 
                         Dim sheetName As String
                         sheetName = dt.TableName

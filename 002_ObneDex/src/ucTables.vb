@@ -298,7 +298,6 @@ Public Class ucTables
             modDataGrid.SetDisplayIndex(dgTable)
             modDataGrid.PreventSorting(dgTable)
             modDataGrid.Centering(dgTable)
-            modDataGrid.Set_Rows_Height(dgTable)
             LblTitle.Text = DT.TableName
         End If
         LastViewOption = ConViewOption
