@@ -115,9 +115,9 @@ Public Class JobsCopyTests
         Dim Tb = Main.ucDailyCal1.ucTables1
         Tb.ConLicense_Stage = 0
         Assert.False(Tb.btnCopyAdv.Visible)
+        ' 2 is also the value the program leaves it at (it reads the stage from frmMain).
         Tb.ConLicense_Stage = 2
         Tb.btnCopyAdv.PerformClick()
-        Tb.ConLicense_Stage = 0
         Dim Dt As DataTable = Tb.dgTable.DataSource
         Dim Lines = Clipboard.GetText.Split({vbCrLf}, StringSplitOptions.None)
         Assert.Equal(Tb.LblTitle.Text, Lines(0))
