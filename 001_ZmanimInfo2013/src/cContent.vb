@@ -40,7 +40,7 @@ Public Class cContent
         ReDim UTtimeArr(dtZmanim.Rows.Count)
         CalculateZmanim(JD, dtZmanim, TP, dtLocations)
         For Each i As Integer In ShownRows(dtZmanim)
-            If UTtimeArr(i) <> Filtered Then Ret.Rows.Add(dtZmanim.Rows(i).Item("ZmanName").ToString, ZmanText(UTtimeArr(i), TP, dtZmanim.Rows(i), Lang))
+            If UTtimeArr(i) <> Filtered Then Ret.Rows.Add(dtZmanim.Rows(i).Item("ZmanName").ToString, ZmanText(UTtimeArr(i), AtDay(JD, TP), dtZmanim.Rows(i), Lang))
         Next
         Return Ret
     End Function
@@ -433,9 +433,10 @@ Public Class cContent
         Return TP.nTimeZone + TP.nSummer
     End Function
 
-    ' The place with the summer offset of JD's day when the clock is automatic.
+    ' The place with the summer offset of JD's day when the clock is automatic, else with the
+    ' fixed offset the clock names (0 winter, 1 summer).
     Private Function AtDay(ByVal JD As Double, ByVal TP As PlaceProperties) As PlaceProperties
-        If SelDllClock = 2 Then TP.nSummer = AutoSummerTime(JD, TP)
+        TP.nSummer = If(SelDllClock = 2, AutoSummerTime(JD, TP), SelDllClock)
         Return TP
     End Function
 

@@ -201,7 +201,7 @@ Partial Class frmOptions
         'pnlLanguage
         '
         Me.pnlLanguage.Controls.Add(Me.rbnHebrew)
-        Me.pnlLanguage.Controls.Add(Me.Label15)
+        Me.tpInterface.Controls.Add(Me.Label15)
         Me.pnlLanguage.Controls.Add(Me.rbnEnglish)
         Me.pnlLanguage.Enabled = False
         Me.pnlLanguage.Location = New System.Drawing.Point(72, 62)
@@ -228,7 +228,7 @@ Partial Class frmOptions
         Me.Label15.BackColor = System.Drawing.Color.Transparent
         Me.Label15.Font = New System.Drawing.Font("Arial", 11.0!)
         Me.Label15.ForeColor = System.Drawing.Color.FromArgb(CType(CType(91, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(134, Byte), Integer))
-        Me.Label15.Location = New System.Drawing.Point(42, 93)
+        Me.Label15.Location = New System.Drawing.Point(114, 155)
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(113, 17)
         Me.Label15.TabIndex = 26

@@ -349,6 +349,7 @@ Public Class ucWeeklyCal
             For i As Short = 0 To 6
                 DaysArr(i).conClock = myClock
             Next
+            ucTables1.aaRefresh()
             Refresh_Weekly_Caption()
         End Set
     End Property
