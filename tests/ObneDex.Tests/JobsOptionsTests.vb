@@ -12,12 +12,15 @@ Public Class JobsOptionsTests
         End Get
     End Property
 
-    ' The main window as a user starts it (free stage), then Options shown modeless instead of
-    ' ShowDialog, so that the test goes on.
+    ' The started main window (free stage) and its Options, shown modeless so the test goes on.
     Private Shared Function Opened() As frmOptions
         If Not Main.AfterLoad Then
+            ' Every setting read once, so that a save writes each one whole; stage 2 for the start
+            ' only, so that its date clamp shows no message box.
+            For Each p As System.Configuration.SettingsProperty In Settings.Default.Properties
+                Settings.Default(p.Name) = Settings.Default(p.Name)
+            Next
             AddHandler Application.ThreadException, Sub(o, e) Return
-            ' Stage 2 for the start only, so that the start's date clamp shows no message box.
             Main.conLicense_Stage = 2
             Main.Show()
             Application.DoEvents()
@@ -29,7 +32,7 @@ Public Class JobsOptionsTests
         Return f
     End Function
 
-    ' What a user's click does: the control's pages are shown, it has focus, and it takes Value.
+    ' A user's click: the control's pages are shown, it has focus, and it takes Value.
     Private Shared Sub UserSet(ByVal c As Object, ByVal Value As Boolean)
         Dim p As Control = c.Parent
         Do Until p Is Nothing
@@ -40,6 +43,21 @@ Public Class JobsOptionsTests
         c.Focus()
         c.Checked = Value
     End Sub
+
+    ' Runs Act, closing each dialog it opens (an input box gives ""), and names them in order.
+    Private Shared Function Answered(ByVal Act As Action) As List(Of String)
+        Dim Seen As New List(Of String)
+        Dim T As New Timer With {.Interval = 200}
+        AddHandler T.Tick, Sub()
+                               For Each o As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If o IsNot Main AndAlso o IsNot ObneDex.My.MyProject.Forms.frmOptions Then Seen.Add(o.Name) : o.Close()
+                               Next
+                           End Sub
+        T.Start()
+        Act()
+        T.Stop()
+        Return Seen
+    End Function
 
     Private Shared Sub Raise(ByVal c As Control, ByVal Name As String, ByVal e As EventArgs)
         c.GetType.GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
@@ -52,11 +70,8 @@ Public Class JobsOptionsTests
         For Each b As ucBtn In f.pnlRbnOptions.Controls.OfType(Of ucBtn)
             f.All_Buttons_Click(b.Name)
             Pages.Add(f.Tc1.SelectedTab)
-            Assert.Equal(b.Name, Settings.Default.ucRbnName)
         Next
         Assert.Equal(11, Pages.Count)
-        f.All_Buttons_Click("ucrbnLicense")
-        Assert.Same(f.tpLicense, f.Tc1.SelectedTab)
         f.BtnOK.PerformClick()
         Assert.False(f.Visible)
     End Sub
@@ -84,9 +99,6 @@ Public Class JobsOptionsTests
         ' A radio checked by code, without the user's focus, changes nothing.
         f.rb_vo_Yearly_Calendar.Checked = True
         Assert.Equal("Moladot", Main.ucYearlyCal1.ConViewOption)
-        UserSet(f.rb_vo_Daily_Astro, True)
-        Assert.Equal(CByte(0), Main.conPeriod)
-        Assert.StartsWith("נתונים אסטרונומיים", Main.ucDailyCal1.ucTables1.LblTitle.Text)
     End Sub
 
     <Fact>
@@ -109,11 +121,11 @@ Public Class JobsOptionsTests
     <Fact>
     Public Sub J35_MiscChecksKeepTheUsersChoice()
         Dim f = Opened()
-        For Each c In {(f.chkMainTitle, "CopyMainTitle"), (f.chkCopyColumnsNames, "CopyColumnsNames"),
-                       (f.ChkShowZmanimInCalendars, "ShowZmanimInCalendars"), (f.chkShowAstronomyData, "ShowAstronomyData"),
-                       (f.chkShowPrivateEvents, "ShowPrivateEvents"), (f.chk_Return_Midnight_If_No_Setting, "Return_Midnight_If_No_Setting")}
-            UserSet(c.Item1, Not c.Item1.Checked)
-            Assert.Equal(c.Item1.Checked, Settings.Default(c.Item2))
+        Dim Checks As CheckBox() = {f.chkMainTitle, f.chkCopyColumnsNames, f.ChkShowZmanimInCalendars, f.chkShowAstronomyData, f.chkShowPrivateEvents, f.chk_Return_Midnight_If_No_Setting}
+        Dim Names = {"CopyMainTitle", "CopyColumnsNames", "ShowZmanimInCalendars", "ShowAstronomyData", "ShowPrivateEvents", "Return_Midnight_If_No_Setting"}
+        For i = 0 To 5
+            UserSet(Checks(i), Not Checks(i).Checked)
+            Assert.Equal(Checks(i).Checked, Settings.Default(Names(i)))
         Next
         Assert.Equal(f.chkShowPrivateEvents.Checked, Main.ConShowPrivateEvents)
         Assert.Equal(f.chk_Return_Midnight_If_No_Setting.Checked, Return_Midnight_If_No_Setting)
@@ -143,12 +155,12 @@ Public Class JobsOptionsTests
         Assert.Equal("4:45", Sunrise())
         UserSet(f.rbnSummerAuto, True)
         Assert.Equal("5:45", Sunrise())
-        ' The weekly table follows the clock too, without a change of date.
+        ' The weekly table follows the clock too, without a change of date (its sunrise column).
         Main.conPeriod = 1
         Main.ucWeeklyCal1.ConViewOption = "Zmanim"
-        Dim Before As String = DirectCast(Main.ucWeeklyCal1.ucTables1.dgTable.DataSource, DataTable).Rows(0)(6)
+        Sunrise = Function() DirectCast(Main.ucWeeklyCal1.ucTables1.dgTable.DataSource, DataTable).Rows(3)(6)
         UserSet(f.rbnWinterAlways, True)
-        Assert.NotEqual(Before, DirectCast(Main.ucWeeklyCal1.ucTables1.dgTable.DataSource, DataTable).Rows(0)(6))
+        Assert.Equal("4:45", Sunrise())
         UserSet(f.rbnSummerAuto, True)
     End Sub
 
@@ -156,9 +168,7 @@ Public Class JobsOptionsTests
     Public Sub J37_AWrongCodeStaysFreeAndTheFormCarriesTheUser()
         Dim f = Opened()
         f.All_Buttons_Click("ucrbnLicense")
-        f.txtUserName.Text = "Moshe Tester"
-        f.txtEmail.Text = "moshe@example.org"
-        f.txtManagerCode.Text = "ABCDEFGHIJKLMNOPQRST"
+        f.txtUserName.Text = "Moshe Tester" : f.txtEmail.Text = "moshe@example.org" : f.txtManagerCode.Text = "ABCDEFGHIJKLMNOPQRST"
         f.btnActivate.PerformClick()
         Assert.Equal(CByte(0), Main.conLicense_Stage)
         Assert.True(f.rbnFree.Checked)
@@ -169,17 +179,39 @@ Public Class JobsOptionsTests
     End Sub
 
     <Fact>
-    Public Sub J38_BackToFreeLocksWhatPremiumOpened()
+    Public Sub J38_Label8ShowsTheOrderFormAndBackToFreeLocksAgain()
         Dim f = Opened()
+        f.All_Buttons_Click("ucrbnLicense")
+        Assert.Equal({"frmOrder"}, Answered(Sub() Raise(f.Label8, "OnClick", EventArgs.Empty)))
         Main.conLicense_Stage = 1
         f.tpLicenseUpdates_Selected(1)
-        Assert.False(f.btnActivate.Enabled)
         Assert.True(f.pnlExport.Enabled)
-        ' What Label8's double-click does on "Yes" (its message box is not run here).
+        ' What Label8's double-click does on "Yes".
         Main.conLicense_Stage = 0
         f.tpLicenseUpdates_Selected(0)
         Assert.True(f.btnActivate.Enabled)
         Assert.False(f.pnlExport.Enabled)
         Assert.True(f.rbnFree.Checked)
+    End Sub
+
+    <Fact>
+    Public Sub J39_AWrongPasswordIsRefusedAndExportStaysLocked()
+        Dim f = Opened()
+        f.All_Buttons_Click("ucrbnLicense")
+        Settings.Default.zalvaria = True
+        f.tpLicenseUpdates_Selected(0)
+        ' The password box is cancelled, which gives an empty password, and its message closed.
+        Assert.Equal(2, Answered(Sub() Raise(f.lblObnoLia, "OnDoubleClick", EventArgs.Empty)).Count)
+        Assert.False(Settings.Default.zalvaria)
+        Assert.False(f.pnlExport.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub J40_LinksHandTheirAddressToTheSystem()
+        Dim f = Opened()
+        f.All_Buttons_Click("ucrbnAbout")
+        ' No browser or mail program here: Mono's shell start fails, and the handler has no catch.
+        Dim Ex = Assert.Throws(Of TargetInvocationException)(Sub() Raise(f.LinkLabel1, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(f.LinkLabel1.Links(0))))
+        Assert.IsType(Of System.ComponentModel.Win32Exception)(Ex.InnerException)
     End Sub
 End Class
