@@ -5,6 +5,14 @@ Imports Settings = ObneDex.My.MySettings
 
 ' Jobs J31-J40: the Options window of the started main window, as btnSettings opens it.
 Public Class JobsOptionsTests
+    Implements IDisposable
+
+    ' After each test Options is closed and its remembered page is as before, for other tests.
+    Private ReadOnly Page As String = Settings.Default.ucRbnName
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ObneDex.My.MyProject.Forms.frmOptions.Hide()
+        Settings.Default.ucRbnName = Page
+    End Sub
 
     Private Shared ReadOnly Property Main As frmMain
         Get
