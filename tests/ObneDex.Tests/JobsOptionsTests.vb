@@ -7,11 +7,10 @@ Imports Settings = ObneDex.My.MySettings
 Public Class JobsOptionsTests
     Implements IDisposable
 
-    ' After each test Options is closed and its remembered page is as before, for other tests.
-    Private ReadOnly Page As String = Settings.Default.ucRbnName
+    ' After each test Options is closed and remembers its first page again, for other tests.
     Public Sub Dispose() Implements IDisposable.Dispose
         ObneDex.My.MyProject.Forms.frmOptions.Hide()
-        Settings.Default.ucRbnName = Page
+        Settings.Default.ucRbnName = Settings.Default.Properties("ucRbnName").DefaultValue
     End Sub
 
     Private Shared ReadOnly Property Main As frmMain
@@ -205,7 +204,6 @@ Public Class JobsOptionsTests
     <Fact>
     Public Sub J39_AWrongPasswordIsRefusedAndExportStaysLocked()
         Dim f = Opened()
-        f.All_Buttons_Click("ucrbnLicense")
         Settings.Default.zalvaria = True
         f.tpLicenseUpdates_Selected(0)
         ' The password box is cancelled, which gives an empty password, and its message closed.
