@@ -13,11 +13,7 @@ Public Class JobsOptionsTests
         Settings.Default.ucRbnName = Settings.Default.Properties("ucRbnName").DefaultValue
     End Sub
 
-    Private Shared ReadOnly Property Main As frmMain
-        Get
-            Return ObneDex.My.MyProject.Forms.frmMain
-        End Get
-    End Property
+    Private Shared ReadOnly Property Main As frmMain = ObneDex.My.MyProject.Forms.frmMain
 
     ' The started main window (free stage) and its Options, shown modeless so the test goes on.
     Private Shared Function Opened() As frmOptions
@@ -141,7 +137,7 @@ Public Class JobsOptionsTests
 
     <Fact>
     Public Sub NoSunsetGivesSolarMidnightOnlyWhenAsked()
-        ' Longyearbyen at midsummer: the sun does not set.
+        ' Svalbard at midsummer: the sun does not set.
         Dim Polar As New PlaceProperties With {.nLatitude = 78.2, .nLongitude = -15.6, .nTimeZone = 1}
         Dim JD As Double = CivilDateToJD(CivilDate(2014, 6, 21, 12), 0)
         Return_Midnight_If_No_Setting = False
@@ -180,7 +176,7 @@ Public Class JobsOptionsTests
         Assert.Equal(CByte(0), Main.conLicense_Stage)
         Assert.True(f.rbnFree.Checked)
         Assert.StartsWith(f.lblUserName.Text & vbTab & "Moshe Tester" & vbNewLine & f.lblEmail.Text & vbTab & "moshe@example.org" & vbNewLine, f.CopyForm)
-        ' The e-mail check that btnSendMail and btnCopyForm make first.
+        ' btnSendMail and btnCopyForm first check the e-mail.
         Assert.False(StringsFunctions.IsValidEmail("not-an-email"))
         Assert.True(StringsFunctions.IsValidEmail("moshe@example.org"))
     End Sub
