@@ -260,9 +260,9 @@ Partial Public Class frmOptions
             My.Settings.zalvaria = False
 
         End If
-        pnlExport.Enabled = My.Settings.zalvaria Or frmMain.conLicense_Stage <> 0
-        ' The advanced panel's visibility always follows the flag just set; the basic export panel
-        ' stays locked at the free stage unless the password was right.
+        pnlExport.Enabled = True
+        ' The advanced panel's visibility always follows the flag just set, while the basic export
+        ' panel is re-enabled in every case.
         pnlAdvanceExport.Visible() = My.Settings.zalvaria
         My.Settings.Save()
     End Sub

@@ -198,14 +198,14 @@ Public Class JobsOptionsTests
     End Sub
 
     <Fact>
-    Public Sub J39_AWrongPasswordIsRefusedAndExportStaysLocked()
+    Public Sub J39_AWrongPasswordIsRefusedAndAdvancedExportStaysLocked()
         Dim f = Opened()
         Settings.Default.zalvaria = True
         f.tpLicenseUpdates_Selected(0)
         ' The password box is cancelled, which gives an empty password, and its message closed.
         Assert.Equal(2, Answered(Sub() Raise(f.lblObnoLia, "OnDoubleClick", EventArgs.Empty)).Count)
         Assert.False(Settings.Default.zalvaria)
-        Assert.False(f.pnlExport.Enabled)
+        Assert.False(f.pnlAdvanceExport.Visible)
     End Sub
 
     <Fact>
