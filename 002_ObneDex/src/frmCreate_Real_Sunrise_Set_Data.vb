@@ -197,6 +197,8 @@ Public Class frmCreate_Real_Sunrise_Set_Data
                 DtSunRiseOrSetData.Columns.Add(HebMonthNameHeb(Hyear, i, False), GetType(String))
                 ' The grid is bound to DtSunRiseOrSetData, so adding a table column creates the
                 ' grid column this index refers to.
+                ' Mono's grid makes no column for one added to its bound table, so it is bound anew.
+                dg1.DataSource = Nothing : dg1.DataSource = DtSunRiseOrSetData
                 dg1.Columns(i - 1).SortMode = DataGridViewColumnSortMode.NotSortable
 
             Next
@@ -421,6 +423,8 @@ Public Class frmCreate_Real_Sunrise_Set_Data
 
         'מחבר את הטבלה הראשית dg1 מטופס זה לטבלת הטופס הנוכחי הבא לכאן
 
+        ' Unbound first, so that Mono's grid takes the table's present columns.
+        dg1.DataSource = Nothing
         dg1.DataSource = DtSunRiseOrSetData
 
         dg1.DataBindings.DefaultDataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged

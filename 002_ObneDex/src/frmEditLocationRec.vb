@@ -348,7 +348,8 @@ Public Class frmEditLocationRec
             .Item("Region") = CmbRegion.Text
             ' Val stores 0 when the candle-lighting text is empty or not a number.
             .Item("Candle_Light_Time") = Val(cmbCandleLight.Text)
-            .Item("ID") = lblID.Text
+            ' A place just added has no ID yet, and Val stores 0 for it.
+            .Item("ID") = Val(lblID.Text)
             .Item("Consider_Height_On_Sunset") = ChkConsiderHeightOnSunset.Checked
 
         End With
