@@ -35,7 +35,9 @@ Public Module ModFiles
     ' into it only when the answer to CopyQuestion is Yes. Returns the bare file name, or "".
     Public Function SelectFileName(ByVal FileName As String, ByVal Extension As String, ByVal InitialDirectory As String, ByVal Dlg As Windows.Forms.OpenFileDialog, ByVal CopyQuestion As String) As String
         With Dlg
-            .InitialDirectory = InitialDirectory
+            ' Callers write the folder with backslashes; the dialog and the check below need this
+            ' system's separator.
+            .InitialDirectory = InitialDirectory.Replace("\"c, IO.Path.DirectorySeparatorChar)
             .FileName = FileName
             .Filter = Extension & " Files (*." & Extension & ")|*." & Extension
             If .ShowDialog <> Windows.Forms.DialogResult.OK Then Return ""
