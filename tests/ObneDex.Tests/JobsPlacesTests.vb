@@ -32,6 +32,16 @@ Public Class JobsPlacesTests
         AddHandler Application.ThreadException, Sub(o, e) Return
     End Sub
 
+    ' The places table from Options (btnGlob), filtered to a region.
+    Private Shared Function OpenList(ByVal Region As String) As FrmLocationsList
+        LoadPlaces()
+        Dim L As FrmLocationsList = ObneDex.My.MyProject.Forms.FrmLocationsList
+        L.SenderFrmName = "frmOptions"
+        L.Show()
+        L.tsCmbSortRegion.SelectedItem = Region
+        Return L
+    End Function
+
     Private Shared Function PlacesFile() As String
         Return IO.File.ReadAllText(MainPath & "GeneralData/World.plc")
     End Function
@@ -112,11 +122,7 @@ Public Class JobsPlacesTests
 
     <Fact>
     Public Sub J28_PlacesTableFiltersAddsAndPicks()
-        LoadPlaces()
-        Dim L As FrmLocationsList = ObneDex.My.MyProject.Forms.FrmLocationsList
-        L.SenderFrmName = "frmOptions"
-        L.Show()
-        L.tsCmbSortRegion.SelectedItem = "Europe"
+        Dim L As FrmLocationsList = OpenList("Europe")
         Assert.Equal(3, L.DG1.Rows.Count)
         ' Add opens the editor on the new row; the user names the place and presses OK.
         WhenShown(Rec, Sub()
@@ -140,11 +146,7 @@ Public Class JobsPlacesTests
 
     <Fact>
     Public Sub J29_EditAPlaceInDegreesMinutesSeconds()
-        LoadPlaces()
-        Dim L As FrmLocationsList = ObneDex.My.MyProject.Forms.FrmLocationsList
-        L.SenderFrmName = "frmOptions"
-        L.Show()
-        L.tsCmbSortRegion.SelectedItem = "Europe"
+        Dim L As FrmLocationsList = OpenList("Europe")
         L.SelRowIndex = ViewRow("Paris")
         WhenShown(Rec, Sub()
                            Rec.RbnMinSec.Checked = True
