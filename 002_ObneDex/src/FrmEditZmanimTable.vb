@@ -590,10 +590,13 @@ Public Class FrmEditZmanimTable
 
 
     Private Sub btnSelectLocation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectLocation.Click
+        Dim I As Integer = lstZmanim.SelectedIndex
         ' Tells the location list which form opened it.
         FrmLocationsList.SenderFrmName = Me.Name
         FrmLocationsList.ShowDialog()
-        frmMain.DtZmanim.Rows(lstZmanim.SelectedIndex).AcceptChanges()
+        ' Mono's list loses its selection when the chosen place is accepted into the row.
+        lstZmanim.SelectedIndex = I
+        frmMain.DtZmanim.Rows(I).AcceptChanges()
 
     End Sub
 

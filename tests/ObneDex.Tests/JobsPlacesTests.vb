@@ -145,6 +145,27 @@ Public Class JobsPlacesTests
     End Sub
 
     <Fact>
+    Public Sub J28_ZmanRowTakesAPlaceFromTheList()
+        MainPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
+        Main.DtZmanim = GetDtZmanim("Ashkenazi.UniZman")
+        LoadPlaces()
+        Dim Z As FrmEditZmanimTable = ObneDex.My.MyProject.Forms.FrmEditZmanimTable
+        Dim L As FrmLocationsList = ObneDex.My.MyProject.Forms.FrmLocationsList
+        Z.Show()
+        Z.lstZmanim.SelectedIndex = 3
+        Z.chkSpecialLoaction.Checked = True
+        WhenShown(L, Sub()
+                         L.SelRowIndex = ViewRow("Tel Aviv")
+                         L.tsbOK.PerformClick()
+                     End Sub)
+        Z.btnSelectLocation.PerformClick()
+        Assert.Equal(3, Z.lstZmanim.SelectedIndex)
+        Assert.Equal("תל אביב Israel", $"{Main.DtZmanim.Rows(3)("Hebrew")} {Main.DtZmanim.Rows(3)("Region")}")
+        ZmanimTableChangedDll = False
+        Z.Close()
+    End Sub
+
+    <Fact>
     Public Sub J29_EditAPlaceInDegreesMinutesSeconds()
         Dim L As FrmLocationsList = OpenList("Europe")
         L.SelRowIndex = ViewRow("Paris")
