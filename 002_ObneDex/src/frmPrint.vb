@@ -290,7 +290,7 @@ Public Class frmPrint
 
     Private Sub tsbPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPrint.Click
         ' Mono's preview leaves its own controller on the document, which would only preview again.
-        PrintDocument1.PrintController = New PrintControllerWithStatusDialog(New StandardPrintController)
+        PrintDocument1.PrintController = New StandardPrintController
         Try
             PrintDocument1.Print()
         Catch ex As InvalidPrinterException

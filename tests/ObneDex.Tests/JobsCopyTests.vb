@@ -12,7 +12,7 @@ Public Class JobsCopyTests
         End Get
     End Property
 
-    ' The main window at the free stage on 3 Sept 2013. It loads at stage 2, so that the start
+    ' The main window at the free stage on 5 May 2014. It loads at stage 2, so that the start
     ' date is not clamped with a message box.
     Private Shared Sub Started(ByVal Period As Byte)
         If Not Main.AfterLoad Then
@@ -25,7 +25,7 @@ Public Class JobsCopyTests
         End If
         Main.conLicense_Stage = 0
         Main.conPeriod = Period
-        Main.ConCivilDate = CivilDate(2013, 9, 3, 12)
+        Main.ConCivilDate = CivilDate(2014, 5, 5, 12)
         Application.DoEvents()
     End Sub
 
@@ -104,8 +104,10 @@ Public Class JobsCopyTests
         Assert.DoesNotContain("Please", Clipboard.GetText)
 
         Started(1)
+        Dim View0 = Main.ucWeeklyCal1.ConViewOption
         Main.ucWeeklyCal1.ConViewOption = "Zmanim"
         Answering(AddressOf Main.ucWeeklyCal1.ucTables1.btnCopy.PerformClick)
+        Main.ucWeeklyCal1.ConViewOption = View0
         Assert.Contains(vbTab & "Please", Clipboard.GetText)
     End Sub
 
@@ -173,6 +175,7 @@ Public Class JobsCopyTests
             Assert.Equal("No printers are installed.", PrintSaid.Last)
         End If
         Settings.Default.MyLandscape = False
+        Settings.Default.PrintingFontSize = 12
     End Sub
 
     ' Options as the program opens it, on its export page.
@@ -224,14 +227,14 @@ Public Class JobsCopyTests
         Try
             Using O = Options()
                 Assert.True(O.pnlAdvanceExport.Visible)
-                O.dtpStart.Value = New Date(2013, 9, 1)
-                O.dtpEnd.Value = New Date(2013, 9, 10)
+                O.dtpStart.Value = New Date(2014, 5, 1)
+                O.dtpEnd.Value = New Date(2014, 5, 10)
                 Dim Txt = IO.File.ReadAllLines(Exported(O, "txt"))
                 ' The table name, column names and types, then one line a day.
                 Assert.Equal(3 + 10, Txt.Length)
                 Assert.True(IO.File.Exists(Exported(O, "xls")))
                 Assert.True(IO.File.Exists(Exported(O, "xlsx")))
-                O.dtpEnd.Value = New Date(2013, 8, 1)
+                O.dtpEnd.Value = New Date(2014, 4, 1)
                 Assert.False(IO.File.Exists(Exported(O, "txt")))
             End Using
         Finally
