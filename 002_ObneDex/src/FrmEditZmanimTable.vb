@@ -305,19 +305,18 @@ Public Class FrmEditZmanimTable
     Private Sub BtnNewZman_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbAddZman.Click
         ' Inserts after the current row. With an empty list SelectedIndex is -1, so the new row
         ' goes in at position 0.
-        frmMain.DtZmanim.Rows.InsertAt(GetDefaultZmanimRow(frmMain.DtZmanim, IsChool(frmMain.conLocation)), lstZmanim.SelectedIndex + 1)
-        ' When the list held no rows before, the new row is the only item and is selected
-        ' directly.
-        If lstZmanim.Items.Count > 1 Then
-            lstZmanim.SelectedIndex += 1
-        Else
-            lstZmanim.SelectedIndex = 0
-        End If
+        ' The new row's place is taken first: Mono's list loses its selection on the insert.
+        Dim NewIndex As Integer = lstZmanim.SelectedIndex + 1
+        frmMain.DtZmanim.Rows.InsertAt(GetDefaultZmanimRow(frmMain.DtZmanim, IsChool(frmMain.conLocation)), NewIndex)
+        lstZmanim.SelectedIndex = NewIndex
         ZmanimTableChangedDll = True
     End Sub
 
     Private Sub BtnDeleteZman_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDeleteZman.Click
-        frmMain.DtZmanim.Rows.RemoveAt(lstZmanim.SelectedIndex)
+        Dim I As Integer = lstZmanim.SelectedIndex
+        frmMain.DtZmanim.Rows.RemoveAt(I)
+        ' Mono's list loses its selection on the removal; the row now in that place is selected.
+        lstZmanim.SelectedIndex = Math.Min(I, lstZmanim.Items.Count - 1)
         ZmanimTableChangedDll = True
     End Sub
 
@@ -359,6 +358,8 @@ Public Class FrmEditZmanimTable
             Dim dum As DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged
             lstZmanim.DataSource = frmMain.DtZmanim
             lstZmanim.DisplayMember = "ZmanName"
+            ' Mono's list loses its selection when Open refills the table; the first row is taken.
+            If lstZmanim.Items.Count > 0 Then lstZmanim.SelectedIndex = 0
 
             chkDisplay.DataBindings.Clear()
             chkDisplay.DataBindings.Add(New Binding("Checked", frmMain.DtZmanim, "ZmanDisplay", True, dum))
@@ -665,7 +666,8 @@ Public Class FrmEditZmanimTable
     End Sub
 
     Private Sub tsbPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPaste.Click
-        Dim str As String = CStr(Clipboard.GetData(DataFormats.Text))
+        ' Read as Unicode text: Mono gives the plain Text format with Hebrew as "?".
+        Dim str As String = Clipboard.GetText
         Dim firstrow = StringToRow(str)
         ' Paste inserts before the selected row, while Add inserts after it.
         frmMain.DtZmanim.Rows.InsertAt(firstrow, lstZmanim.SelectedIndex)

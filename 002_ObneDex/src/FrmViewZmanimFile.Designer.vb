@@ -43,6 +43,7 @@ Partial Class FrmViewZmanimFile
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(800, 450)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.SizableToolWindow
         Me.Controls.Add(Me.dgZmanim)
         Me.Name = "FrmViewZmanimFile"
         Me.ShowInTaskbar = False
