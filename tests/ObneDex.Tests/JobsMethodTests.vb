@@ -5,8 +5,18 @@ Imports Zmanim_Info_2013.basicFunctions
 
 ' J16-J24: the zmanim method's editor and its dialogs, driven as the program drives them.
 Public Class JobsMethodTests
+    Implements IDisposable
 
     Private Shared ReadOnly Forms As ObneDex.My.MyProject.MyForms = ObneDex.My.MyProject.Forms
+    Private ReadOnly OldFile As String = ObneDex.My.Settings.ZmanimFileName
+    Private ReadOnly OldTable As DataTable = Forms.frmMain.DtZmanim
+
+    ' Other tests find the method file and table as they were.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ObneDex.My.Settings.ZmanimFileName = OldFile
+        If OldTable Is Nothing Then Forms.frmMain.DtZmanim = Nothing Else Forms.frmMain.conDtZmanim = OldTable
+        ZmanimTableChangedDll = False
+    End Sub
 
     Private Shared Sub LoadTable(ByVal FileName As String)
         MainPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "/"
@@ -59,7 +69,7 @@ Public Class JobsMethodTests
     <Fact>
     Public Sub J16_EditorAddsMovesCopiesAndDeletesRows()
         Dim f = Editor()
-        Assert.EndsWith("False", f.Text)
+        Assert.False(f.tsbSave.Enabled)
         Dim Count As Integer = Names.Length
         f.lstZmanim.SelectedIndex = 9
         f.tsbAddZman.PerformClick()
@@ -80,7 +90,11 @@ Public Class JobsMethodTests
         f.tsbCopy.PerformClick()
         f.tsbPaste.PerformClick()
         Assert.Equal(Names(2), Names(1))
-        CloseEditor()
+        ' Closing a changed table asks to save; any answer but Yes reloads it from its file.
+        Assert.True(ZmanimTableChangedDll)
+        DismissNextBox()
+        f.Close()
+        Assert.Equal(Count, Names.Length)
     End Sub
 
     <Fact>
