@@ -176,6 +176,10 @@ Public Class JobsCopyTests
         End If
         Settings.Default.MyLandscape = False
         Settings.Default.PrintingFontSize = 12
+        ' Without a printer Mono's preview leaves its status forms open.
+        For Each F In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Name = "PrintingDialog").ToArray
+            F.Close()
+        Next
     End Sub
 
     ' Options as the program opens it, on its export page.
@@ -262,6 +266,8 @@ Public Class JobsCopyTests
             Assert.Equal("0.833", Saved.Rows(41)(1))
         Finally
             MainPath = Path0
+            ' The table a start without a saved one has.
+            Create_New_Ref_Table()
         End Try
     End Sub
 End Class
