@@ -88,7 +88,8 @@ Public Module ModCivilDate
     End Function
 
     Public Function LmonthNameHeb(ByVal Month As Short) As String
-        Return HebMonths(Month - 1)
+        ' Month 13 is January of the next year (the yearly view's spare 13th row in civil years).
+        Return HebMonths((Month - 1) Mod 12)
     End Function
 
     Public Function LangLoaziMonthName(ByVal Month As Short, ByVal Language As Byte) As String
