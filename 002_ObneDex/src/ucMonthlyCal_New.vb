@@ -60,7 +60,7 @@ Public Class ucMonthlyCal_New
         Set(ByVal value As Civil_Date)
             ' Same instant as the stored date: nothing to do. Below this, the month key is
             ' compared with the last one shown, so only a change of month goes on to rebuild the
-            ' grid. A date change inside the same month is stored and returns there.
+            ' grid. A date change inside the same month is stored, framed and returns there.
             If CivilDateToJD(myCivilDate, myPlace.nTimeZone) = CivilDateToJD(value, myPlace.nTimeZone) Then Return
             myCivilDate = value
             myHebDate = CivilDateToHebrew_Date(myCivilDate, myPlace.nTimeZone)
@@ -68,10 +68,10 @@ Public Class ucMonthlyCal_New
                 ' While conCalendarType is neither "Civil" nor "Hebrew" (it starts as ""), no
                 ' month check runs and every new date rebuilds the grid.
                 Case "Civil"
-                    If Y10000_M(myCivilDate.Year, myCivilDate.Month) = at Then Return
+                    If Y10000_M(myCivilDate.Year, myCivilDate.Month) = at Then SetFrame(GetPoint(myCivilDate)) : Return
                     at = Y10000_M(myCivilDate.Year, myCivilDate.Month)
                 Case "Hebrew"
-                    If Y10000_M(myHebDate.Year, myHebDate.Month) = ar Then Return
+                    If Y10000_M(myHebDate.Year, myHebDate.Month) = ar Then SetFrame(GetPoint(myCivilDate)) : Return
                     ar = Y10000_M(myHebDate.Year, myHebDate.Month)
             End Select
 

@@ -457,7 +457,7 @@ Public Class ucWeeklyCal
         Else
             ' The leading two digits are dropped from the second civil year, so 2010 and 2011 give
             ' "2010 - 11".
-            GimStr2 = " - " & GimStr2.Replace(GimStr2.Substring(0, 2), "")
+            GimStr2 = " - " & GimStr2.Substring(2)
         End If
 
         If LmonthStr1 <> LmonthStr2 Then
@@ -496,6 +496,8 @@ Public Class ucWeeklyCal
     End Property
 
     Public Sub SetFrame(ByVal WD As Short)
+        ' As in the monthly and yearly views: the hidden TextBox1 takes the arrow keys.
+        TextBox1.Focus()
         For i As Short = 0 To 6
 
             ' WD from 1 to 7 frames row WD - 1. Any other value clears every frame.
