@@ -294,6 +294,8 @@ Public Class ucTables
             dgTable.DataSource = Nothing
             LblTitle.Text = "רכוש את גירסת הפרימיום !"
         Else
+            ' Mono sizes rows a little short of the font and then draws no text in them.
+            dgTable.RowTemplate.Height = dgTable.DefaultCellStyle.Font.Height + 8
             dgTable.DataSource = DT
             modDataGrid.SetDisplayIndex(dgTable)
             modDataGrid.PreventSorting(dgTable)
