@@ -114,7 +114,8 @@ Public Module ModHebDate
     Public Function HebMonthNameHeb(ByVal HebYear As Short, ByVal Month As Short, ByVal Flag As Boolean) As String
         Dim Key As Integer = MonthKey(HebYear, Month)
         If Key = 7 And IsLeap(HebYear) Then Return "אדר ב׳"
-        Return MonthNames(Key)
+        ' Month 13 of a common year is Tishrei of the next (the yearly view's spare 13th row).
+        Return MonthNames((Key - 1) Mod 13 + 1)
     End Function
 
     ' The month number of a name in the given year. A plain Adar in a leap year is Adar I, and

@@ -261,6 +261,8 @@ Public Class ucDailyCal
         End Get
         Set(ByVal value As Byte)
             myClock = value
+            ' The astronomy table takes its summer time from this clock mode too.
+            ucTables1.conClock = value
             Refresh_Daily_Caption()
         End Set
     End Property
