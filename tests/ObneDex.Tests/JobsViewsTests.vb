@@ -11,14 +11,12 @@ Public Class JobsViewsTests
         End Get
     End Property
 
-    ' What the user saw right after the start that restored the saved state below, and what
-    ' the handlers threw (Mono would close the program for it).
+    ' What the start showed, and what the handlers threw (Mono would close the program for it).
     Private Shared Restored As String
     Private Shared ReadOnly Thrown As New List(Of String)
 
-    ' The start as the program makes it (MyApplication saves every setting whole first), from a
-    ' saved monthly civil table. It starts at stage 2 only so that today's date, past the free
-    ' limit, brings up no message box; the jobs then run at the free stage.
+    ' The program's start (MyApplication saves every setting whole first) from a saved monthly
+    ' civil table; at stage 2 only so that today's date brings up no message box.
     Private Shared Sub Started()
         If Main.AfterLoad Then Exit Sub
         With Settings.Default
@@ -37,7 +35,7 @@ Public Class JobsViewsTests
         End With
     End Sub
 
-    ' A user's pick: the control has focus when it changes.
+    ' A user's pick: the control has focus as it changes.
     Private Shared Sub Pick(ByVal c As Control)
         Application.DoEvents()
         c.Focus()
