@@ -492,6 +492,18 @@ Partial Public Class frmMain
 
     End Sub
 
+    ''' <summary>
+    ''' Mono passes no shortcut key to the items of the hidden menu, so they are passed on here.
+    ''' </summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        For Each Top As ToolStripMenuItem In MenuStrip1.Items
+            For Each Item As ToolStripMenuItem In Top.DropDownItems
+                If Item.ShortcutKeys = keyData Then Item.PerformClick() : Return True
+            Next
+        Next
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
+
     Private Sub tsmQuit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmQuit.Click
 
         Me.Close()

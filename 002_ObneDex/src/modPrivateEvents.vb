@@ -836,6 +836,7 @@ Public Module modPrivateEvents
             .Item("Text_Enable") = True
             .Item(Ev_CalendarType) = CalendarType_Hebrew
             .Item(Ev_DateSort) = DateSort_Once_a_Year
+            .Item(Ev_Change_Date) = ChangeDate_None
 
             .Item(Ev_Day_of_Week) = Day_Of_Week_All_Days
             .Item(Ev_CivilDay) = 1

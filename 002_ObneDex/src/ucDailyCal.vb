@@ -127,7 +127,8 @@ Public Class ucDailyCal
                 DisplayFileName = CStr(dv2(0)("PictureFileName"))
                 Dim FileName As String = ModPublics.MainPath & "Media\" & DisplayFileName
                 If FileExist(FileName) Then
-                    pnlPicture.BackgroundImage = Image.FromFile(FileName)
+                    ' GDI+ takes the path in this system's separators.
+                    pnlPicture.BackgroundImage = Image.FromFile(FileName.Replace("\"c, IO.Path.DirectorySeparatorChar))
                 End If
 
             End If

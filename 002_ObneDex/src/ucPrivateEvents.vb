@@ -404,6 +404,9 @@ Public Class ucPrivateEvents
             newRow.Item("Day_of_Week") = lblDayOfWeek.Text
 
         End With
+        ' Mono's bindings write a pushed value straight back, which breaks the views while the row
+        ' is being added; RefreshBinding below binds a new view anyway.
+        BindingContext(dvEvents).SuspendBinding()
         modDllPublics.DtPrivateEvents.Rows.Add(newRow)
         modDllPublics.DtPrivateEvents.AcceptChanges()
         RefreshBinding()
@@ -570,10 +573,10 @@ Public Class ucPrivateEvents
 
     Private Sub txtPictureFilename_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPictureFilename.TextChanged
         ' Picture names are relative to the Media folder. Image.FromFile keeps the file open while
-        ' the image is in use.
+        ' the image is in use. GDI+ takes the path in this system's separators.
         Dim Picture As String = MainPath & "Media\" & txtPictureFilename.Text
         If ModFiles.FileExist(Picture) Then
-            pct1.BackgroundImage = Image.FromFile(Picture)
+            pct1.BackgroundImage = Image.FromFile(Picture.Replace("\"c, IO.Path.DirectorySeparatorChar))
         Else
             pct1.BackgroundImage = Nothing
         End If
