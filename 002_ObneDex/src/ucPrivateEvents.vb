@@ -166,7 +166,9 @@ Public Class ucPrivateEvents
         If modDllPublics.DtPrivateEvents Is Nothing Then Exit Sub
         Try
             ' Create One-Click Data-View
-            dvEvents = New DataView(modDllPublics.DtPrivateEvents)
+            ' Mono never unhooks a cleared binding from its control, so the view is kept while the
+            ' table is the same: the old bindings then write to the same current row.
+            If dvEvents Is Nothing OrElse dvEvents.Table IsNot modDllPublics.DtPrivateEvents Then dvEvents = New DataView(modDllPublics.DtPrivateEvents)
             dvEvents.Sort = "DateSort, Time_Start ASC"
             ' Define Disply Members
             Dim updatemode As DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged
@@ -405,9 +407,10 @@ Public Class ucPrivateEvents
 
         End With
         ' Mono's bindings write a pushed value straight back, which breaks the views while the row
-        ' is being added; RefreshBinding below binds a new view anyway.
+        ' is being added.
         BindingContext(dvEvents).SuspendBinding()
         modDllPublics.DtPrivateEvents.Rows.Add(newRow)
+        BindingContext(dvEvents).ResumeBinding()
         modDllPublics.DtPrivateEvents.AcceptChanges()
         RefreshBinding()
         ' Selects by display text, so with duplicate names the first match is selected.
