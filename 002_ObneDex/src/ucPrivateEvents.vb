@@ -59,6 +59,9 @@ Public Class ucPrivateEvents
 
         ' This call is required by the designer.
         InitializeComponent()
+        ' Filled here, before the program binds a table: under Mono a binding that finds its combo
+        ' empty when the control is first shown throws, and the program closes.
+        ResetComboboxes()
         AfterLoad = True
         ' Add any initialization after the InitializeComponent() call.
 
@@ -840,7 +843,6 @@ Public Class ucPrivateEvents
         ' Created up front so the file dialogs and copies have a target folder.
         If Not Directory.Exists(ModPublics.MainPath & "Media\") Then _
             Directory.CreateDirectory(ModPublics.MainPath & "Media\")
-        ResetComboboxes()
         RefreshBinding()
         UpdateTitle()
         ModPublics.Amp1.MediaStop()
