@@ -1,0 +1,138 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Zmanim_Info_2013.modDllPublics
+Imports Settings = ObneDex.My.MySettings
+
+' Jobs J41-J46: the events view of the started main window, its alarm states and its file.
+Public Class JobsEventsTests
+    Implements IDisposable
+
+    Private Shared ReadOnly Property Main As frmMain = ObneDex.My.MyProject.Forms.frmMain
+    Private Shared ReadOnly Property Ev As ucPrivateEvents = Main.ucAlarms1.ucEvents1
+
+    ' Back to editing and to the weekly view, for other tests.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UserCheck(Main.ucAlarms1.rbnEdit)
+        Main.conPeriod = 1
+    End Sub
+
+    ' The started main window (stage 2 for the start only, so its date clamp shows no box) on the
+    ' events view with an empty events file of its own, on a day inside the free stage.
+    Private Shared Sub Opened(ByVal Name As String)
+        If Not Main.AfterLoad Then
+            For Each p As System.Configuration.SettingsProperty In Settings.Default.Properties
+                Settings.Default(p.Name) = Settings.Default(p.Name)
+            Next
+            AddHandler Application.ThreadException, Sub(o, e) Return
+            Main.conLicense_Stage = 2
+            Main.Show()
+            Application.DoEvents()
+            Main.conLicense_Stage = 0
+        End If
+        Main.conPeriod = 4
+        Main.ConCivilDate = CivilDate(2013, 5, 1, 10)
+        SaveSimpleDataTable(File(Name), CreateNewTable(Name))
+        Ev.prFileName = File(Name)
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function File(ByVal Name As String) As String
+        Return MainPath & "EventsTables\" & Name & ".Events"
+    End Function
+
+    ' A WAV of the given seconds in the Media folder (8000 bytes a second).
+    Private Shared Sub Wav(ByVal Name As String, ByVal Seconds As Integer)
+        Dim Size As Integer = 8000 * Seconds
+        Using w As New IO.BinaryWriter(IO.File.Create(MainPath & "Media\" & Name))
+            w.Write("RIFF".ToCharArray) : w.Write(36 + Size) : w.Write("WAVEfmt ".ToCharArray) : w.Write(16)
+            w.Write(CShort(1)) : w.Write(CShort(1)) : w.Write(8000) : w.Write(8000) : w.Write(CShort(1)) : w.Write(CShort(8))
+            w.Write("data".ToCharArray) : w.Write(Size) : w.Write(New Byte(Size - 1) {})
+        End Using
+    End Sub
+
+    ' A user's click on a check or radio button: it has focus as it changes.
+    Private Shared Sub UserCheck(ByVal c As Object, Optional ByVal Value As Boolean = True)
+        Application.DoEvents()
+        c.Focus()
+        c.Checked = Value
+    End Sub
+
+    ' Runs Act and answers each dialog it opens: Reply, else Yes. Returns their names.
+    Private Shared Function Answered(ByVal Act As Action, Optional ByVal Reply As Action(Of Form) = Nothing) As List(Of String)
+        Dim Seen As New List(Of String)
+        Dim T As New Timer With {.Interval = 200}
+        AddHandler T.Tick, Sub()
+                               For Each o As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList
+                                   Seen.Add(o.Name)
+                                   If Reply IsNot Nothing Then Reply(o) Else o.DialogResult = DialogResult.Yes
+                               Next
+                           End Sub
+        T.Start()
+        Act()
+        T.Stop()
+        Return Seen
+    End Function
+
+    ' tsbAddEvent, with the name and date kind typed into frmAddEvent.
+    Private Shared Sub Add(ByVal Name As String, ByVal DateSort As Byte)
+        Answered(Sub() Ev.tsbAddEvent.PerformClick(), Sub(f)
+                                                          Dim a As frmAddEvent = f
+                                                          a.txtEventName.Text = Name : a.DateSort = DateSort
+                                                          a.Close()
+                                                      End Sub)
+    End Sub
+
+    Private Shared Function Rows(ByVal ParamArray Cols() As String) As String
+        Return String.Join("|", DtPrivateEvents.Rows.Cast(Of DataRow).Select(Function(R) String.Join(" ", Cols.Select(Function(c) R(c).ToString))))
+    End Function
+
+    Private Shared Sub Tick()
+        Answered(Sub() GetType(frmMain).GetMethod("tmrCalendar_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {Nothing, EventArgs.Empty}))
+    End Sub
+
+    <Fact>
+    Public Sub J41_SimulationFindsTheEventAndRealTimeStopsAt2020()
+        Opened("J41")
+        Add("Bell", 0)
+        Wav("t.wav", 1)
+        Ev.lstFileNames.Items.Add("t.wav") : Ev.RefreshTxtFileName()
+        Assert.Equal("Default audio device", Main.ucAlarms1.cmbAudioDevices.Items(0))
+        ' Simulation: one second a tick, the current event selected and its audio looped.
+        UserCheck(Main.ucAlarms1.rbnSimulate)
+        Assert.True(Main.tmrCalendar.Enabled)
+        Ev.lstEvents.ClearSelected()
+        Tick()
+        Assert.InRange(Main.ConCivilDate.Hours - 10, 0.9 / 3600, 1.1 / 3600)
+        Assert.Equal(0, Ev.lstEvents.SelectedIndex)
+        Assert.Equal(cAdvanceMediaPlayer.PlayState.Running, Amp1.currentState)
+        Assert.EndsWith("Media\t.wav", Amp1.prPlayListFiles(0))
+        ' Real time at the free stage: today is past its limit, so a box, 2020-01-01 and no timer.
+        UserCheck(Main.ucAlarms1.rbnRealTime)
+        Assert.Single(Answered(AddressOf Tick))
+        Assert.Equal("2020 1 1", $"{Main.ConCivilDate.Year} {Main.ConCivilDate.Month} {Main.ConCivilDate.Day}")
+        Assert.False(Main.tmrCalendar.Enabled)
+        UserCheck(Main.ucAlarms1.rbnEdit)
+        Assert.Equal(cAdvanceMediaPlayer.PlayState.Stopped, Amp1.currentState)
+    End Sub
+
+    <Fact>
+    Public Sub J42_EventsAreAddedEditedAndDeleted()
+        Opened("J42")
+        Add("Wake", 0)
+        Add("Yahrzeit", 2)
+        ' The second event edited: its name, no Shabbat, from 10 minutes after sunrise.
+        Ev.lstEvents.SelectedIndex = 1
+        Ev.txtEventText.Focus() : Ev.txtEventText.Text = "Yahrzeit 2"
+        UserCheck(Ev.chkDay7, False)
+        Ev.cmbStartTimeKind.Focus() : Ev.cmbStartTimeKind.SelectedIndex = 3
+        Ev.dtpStartHour.Focus() : Ev.dtpStartHour.Value = New Date(2001, 1, 1, 0, 10, 0)
+        ' Moving between the events writes nothing into the other one.
+        Ev.lstEvents.SelectedIndex = 0
+        Ev.lstEvents.SelectedIndex = 1
+        Const Cols = "EventText DateSort Change_Date Day_of_Week Start_Time_Kind Time_Start"
+        Assert.Equal("Wake 0 0 ******* 0 00000|Yahrzeit 2 2 0 ******0 3 00600", Rows(Cols.Split(" "c)))
+        Ev.lstEvents.SelectedIndex = 0
+        Assert.Single(Answered(Sub() Ev.tsbDeleteEvent.PerformClick()))
+        Assert.Equal("Yahrzeit 2", Rows("EventText"))
+    End Sub
+End Class
