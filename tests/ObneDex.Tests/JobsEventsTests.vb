@@ -135,4 +135,88 @@ Public Class JobsEventsTests
         Assert.Single(Answered(Sub() Ev.tsbDeleteEvent.PerformClick()))
         Assert.Equal("Yahrzeit 2", Rows("EventText"))
     End Sub
+
+    <Fact>
+    Public Sub J43_AudioFilesPlayAndAPictureShows()
+        Opened("J43")
+        Add("Bell", 0)
+        Wav("a.wav", 2) : Wav("b.wav", 1)
+        ' The two files btnAddAudio took, joined into the event's list; then one deleted.
+        Ev.lstFileNames.Items.AddRange({"a.wav", "b.wav"}) : Ev.RefreshTxtFileName()
+        Ev.lstFileNames.SelectedIndex = 0
+        Ev.btnDeleteAudio.PerformClick()
+        Assert.Equal("b.wav 58", Rows("AudioFileName", "Alarm_Duration"))
+        ' Play loops the chosen file until pressed again.
+        Ev.lstFileNames.SelectedIndex = 0
+        Ev.btnPlay.PerformClick()
+        Assert.Equal(cAdvanceMediaPlayer.PlayState.Running, Amp1.currentState)
+        Assert.EndsWith("Media\b.wav", Amp1.prPlayListFiles(0))
+        Ev.btnPlay.PerformClick()
+        Assert.Equal(cAdvanceMediaPlayer.PlayState.Stopped, Amp1.currentState)
+        Ev.nudVolume.Focus() : Ev.nudVolume.Value = 80
+        Assert.Equal(CByte(80), Amp1.prVolume)
+        ' A picture in the Media folder, as btnBrowsePicture names it, shows beside the event.
+        Using b As New Drawing.Bitmap(4, 4)
+            b.Save((MainPath & "Media/p.png").Replace("\"c, "/"c), Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Ev.txtPictureFilename.Text = "p.png"
+        Assert.NotNull(Ev.pct1.BackgroundImage)
+        Assert.Equal("80 p.png", Rows("Alarm_Volume", "PictureFileName"))
+    End Sub
+
+    <Fact>
+    Public Sub J44_TheHiddenFileButtonsCodeSavesAndMakesANewFile()
+        Opened("J44")
+        Assert.False(Ev.tsbNew.Visible Or Ev.tsbOpen.Visible Or Ev.tsbSave.Visible Or Ev.tsbSaveAs.Visible Or Ev.tsbOK.Visible)
+        Add("Bell", 0)
+        ' tsbOKClick, which the program runs at exit, saves the file.
+        Ev.tsbOKClick()
+        Assert.False(Ev.prFileChanged)
+        Assert.Equal("Bell", OpenPrivateEventsTable(File("J44")).Rows(0)("EventText"))
+        ' New: asked to save the changed file (Yes), then the new table's name.
+        Add("Gong", 0)
+        Dim Seen = Answered(Sub() Ev.GetType.GetMethod("tsbNew_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ev, {Nothing, EventArgs.Empty}),
+                            Sub(f)
+                                If f.Controls.OfType(Of TextBox).Any Then f.Controls.OfType(Of TextBox).First.Text = "J44b"
+                                f.DialogResult = If(f.Controls.OfType(Of TextBox).Any, DialogResult.OK, DialogResult.Yes)
+                            End Sub)
+        Assert.Equal(2, Seen.Count)
+        Assert.Equal(2, OpenPrivateEventsTable(File("J44")).Rows.Count)
+        Assert.True(IO.File.Exists(File("J44b")))
+        Assert.Equal(File("J44b"), Ev.prFileName)
+        Assert.Equal(0, DtPrivateEvents.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub J45_CtrlQReachesTheHiddenMenuAndANewStartShowsTheSavedEvents()
+        Opened("J45")
+        ' Mono gives the hidden menu's shortcut keys to no item; the window passes them on (Ctrl+L
+        ' has an empty item, Ctrl+Q itself would end the test run).
+        Dim Key = Function(k As Keys) CBool(GetType(frmMain).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {New Message, k}))
+        Assert.True(Key(Keys.Control Or Keys.L))
+        Assert.False(Key(Keys.Control Or Keys.K))
+        Add("Bell", 2)
+        Ev.tsbOKClick()
+        ' A new start binds the saved file before its events view is first shown (Me_Load_Sub).
+        Dim Thrown As New List(Of Exception)
+        Dim H As Threading.ThreadExceptionEventHandler = Sub(o, e) Thrown.Add(e.Exception)
+        AddHandler Application.ThreadException, H
+        DtPrivateEvents = OpenPrivateEventsTable(File("J45"))
+        Using Host As New Form, Fresh As New ucPrivateEvents
+            Fresh.prFileName = File("J45")
+            Host.Controls.Add(Fresh)
+            Host.Show()
+            Application.DoEvents()
+            Assert.Equal("Bell 2", Fresh.lstEvents.Text & " " & Fresh.cmbDateSort.SelectedIndex)
+        End Using
+        RemoveHandler Application.ThreadException, H
+        Assert.Empty(Thrown)
+    End Sub
+
+    <Fact>
+    Public Sub J46_TheHiddenSpecialButtonsCallShowsTheDaysZmanim()
+        Opened("J46")
+        Assert.False(Main.btnSpecial.Visible)
+        Assert.Single(Answered(Sub() GetType(frmMain).GetMethod("btnSpecial_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {Nothing, EventArgs.Empty})))
+    End Sub
 End Class
