@@ -59,6 +59,9 @@ Public Class ucPrivateEvents
 
         ' This call is required by the designer.
         InitializeComponent()
+        ' Filled here, before the program binds a table: under Mono a binding that finds its combo
+        ' empty when the control is first shown throws, and the program closes.
+        ResetComboboxes()
         AfterLoad = True
         ' Add any initialization after the InitializeComponent() call.
 
@@ -166,7 +169,9 @@ Public Class ucPrivateEvents
         If modDllPublics.DtPrivateEvents Is Nothing Then Exit Sub
         Try
             ' Create One-Click Data-View
-            dvEvents = New DataView(modDllPublics.DtPrivateEvents)
+            ' Mono never unhooks a cleared binding from its control, so the view is kept while the
+            ' table is the same: the old bindings then write to the same current row.
+            If dvEvents Is Nothing OrElse dvEvents.Table IsNot modDllPublics.DtPrivateEvents Then dvEvents = New DataView(modDllPublics.DtPrivateEvents)
             dvEvents.Sort = "DateSort, Time_Start ASC"
             ' Define Disply Members
             Dim updatemode As DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged
@@ -404,7 +409,11 @@ Public Class ucPrivateEvents
             newRow.Item("Day_of_Week") = lblDayOfWeek.Text
 
         End With
+        ' Mono's bindings write a pushed value straight back, which breaks the views while the row
+        ' is being added.
+        BindingContext(dvEvents).SuspendBinding()
         modDllPublics.DtPrivateEvents.Rows.Add(newRow)
+        BindingContext(dvEvents).ResumeBinding()
         modDllPublics.DtPrivateEvents.AcceptChanges()
         RefreshBinding()
         ' Selects by display text, so with duplicate names the first match is selected.
@@ -570,10 +579,10 @@ Public Class ucPrivateEvents
 
     Private Sub txtPictureFilename_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPictureFilename.TextChanged
         ' Picture names are relative to the Media folder. Image.FromFile keeps the file open while
-        ' the image is in use.
+        ' the image is in use. GDI+ takes the path in this system's separators.
         Dim Picture As String = MainPath & "Media\" & txtPictureFilename.Text
         If ModFiles.FileExist(Picture) Then
-            pct1.BackgroundImage = Image.FromFile(Picture)
+            pct1.BackgroundImage = Image.FromFile(Picture.Replace("\"c, IO.Path.DirectorySeparatorChar))
         Else
             pct1.BackgroundImage = Nothing
         End If
@@ -834,7 +843,6 @@ Public Class ucPrivateEvents
         ' Created up front so the file dialogs and copies have a target folder.
         If Not Directory.Exists(ModPublics.MainPath & "Media\") Then _
             Directory.CreateDirectory(ModPublics.MainPath & "Media\")
-        ResetComboboxes()
         RefreshBinding()
         UpdateTitle()
         ModPublics.Amp1.MediaStop()
