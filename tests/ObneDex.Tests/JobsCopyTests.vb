@@ -6,24 +6,9 @@ Imports Settings = ObneDex.My.MySettings
 ' (xvfb-run).
 Public Class JobsCopyTests
 
-    Private Shared ReadOnly Property Main As frmMain
-        Get
-            Return ObneDex.My.MyProject.Forms.frmMain
-        End Get
-    End Property
-
-    ' The main window at the free stage on 5 May 2014. It loads at stage 2, so that the start
-    ' date is not clamped with a message box.
+    ' The started main window at the free stage on 5 May 2014.
     Private Shared Sub Started(ByVal Period As Byte)
-        If Not Main.AfterLoad Then
-            For Each p As System.Configuration.SettingsProperty In Settings.Default.Properties
-                Settings.Default(p.Name) = Settings.Default(p.Name)
-            Next
-            Main.conLicense_Stage = 2
-            Main.Show()
-            Application.DoEvents()
-        End If
-        Main.conLicense_Stage = 0
+        MainWindow.Started()
         Main.conPeriod = Period
         Main.ConCivilDate = CivilDate(2014, 5, 5, 12)
         Application.DoEvents()

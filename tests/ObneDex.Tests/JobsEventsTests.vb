@@ -1,13 +1,11 @@
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports Zmanim_Info_2013.modDllPublics
-Imports Settings = ObneDex.My.MySettings
 
 ' Jobs J41-J46: the events view of the started main window, its alarm states and its file.
 Public Class JobsEventsTests
     Implements IDisposable
 
-    Private Shared ReadOnly Property Main As frmMain = ObneDex.My.MyProject.Forms.frmMain
     Private Shared ReadOnly Property Ev As ucPrivateEvents = Main.ucAlarms1.ucEvents1
 
     ' Back to editing and to the weekly view, for other tests.
@@ -16,19 +14,10 @@ Public Class JobsEventsTests
         Main.conPeriod = 1
     End Sub
 
-    ' The started main window (stage 2 for the start only, so its date clamp shows no box) on the
-    ' events view with an empty events file of its own, on a day inside the free stage.
+    ' The started main window on the events view with an empty events file of its own, on a day
+    ' inside the free stage.
     Private Shared Sub Opened(ByVal Name As String)
-        If Not Main.AfterLoad Then
-            For Each p As System.Configuration.SettingsProperty In Settings.Default.Properties
-                Settings.Default(p.Name) = Settings.Default(p.Name)
-            Next
-            AddHandler Application.ThreadException, Sub(o, e) Return
-            Main.conLicense_Stage = 2
-            Main.Show()
-            Application.DoEvents()
-            Main.conLicense_Stage = 0
-        End If
+        Started()
         Main.conPeriod = 4
         Main.ConCivilDate = CivilDate(2013, 5, 1, 10)
         SaveSimpleDataTable(File(Name), CreateNewTable(Name))

@@ -13,22 +13,9 @@ Public Class JobsOptionsTests
         Settings.Default.ucRbnName = Settings.Default.Properties("ucRbnName").DefaultValue
     End Sub
 
-    Private Shared ReadOnly Property Main As frmMain = ObneDex.My.MyProject.Forms.frmMain
-
     ' The started main window (free stage) and its Options, shown modeless so the test goes on.
     Private Shared Function Opened() As frmOptions
-        If Not Main.AfterLoad Then
-            ' Every setting read once, so that a save writes each one whole; stage 2 for the start
-            ' only, so that its date clamp shows no message box.
-            For Each p As System.Configuration.SettingsProperty In Settings.Default.Properties
-                Settings.Default(p.Name) = Settings.Default(p.Name)
-            Next
-            AddHandler Application.ThreadException, Sub(o, e) Return
-            Main.conLicense_Stage = 2
-            Main.Show()
-            Application.DoEvents()
-            Main.conLicense_Stage = 0
-        End If
+        Started()
         Dim f As frmOptions = ObneDex.My.MyProject.Forms.frmOptions
         f.Show()
         Application.DoEvents()

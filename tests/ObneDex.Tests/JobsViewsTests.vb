@@ -5,40 +5,11 @@ Imports Settings = ObneDex.My.MySettings
 ' Jobs J01-J08: the main window's views, run through the program's own forms and handlers.
 Public Class JobsViewsTests
 
-    Private Shared ReadOnly Property Main As frmMain
-        Get
-            Return ObneDex.My.MyProject.Forms.frmMain
-        End Get
-    End Property
-
-    ' What the start showed, and what the handlers threw (Mono would close the program for it).
-    Private Shared Restored As String
-    Private Shared ReadOnly Thrown As New List(Of String)
-
-    ' The program's start (MyApplication saves every setting whole first) from a saved monthly
-    ' civil table; at stage 2 only so that today's date brings up no message box.
-    Private Shared Sub Started()
-        If Main.AfterLoad Then Exit Sub
-        With Settings.Default
-            For Each p As System.Configuration.SettingsProperty In .Properties
-                .Item(p.Name) = .Item(p.Name)
-            Next
-            .Period = 2 : .sel_Calendar_Type = "Civil" : .ucMonthlyCal1_ViewOption = "Zmanim"
-        End With
-        AddHandler Application.ThreadException, Sub(o, e) Thrown.Add(e.Exception.ToString)
-        Main.conLicense_Stage = 2
-        Main.Show()
-        Application.DoEvents()
-        Main.conLicense_Stage = 0
-        With Main.ucMonthlyCal1
-            Restored = $"{Main.rbnMonth.Checked} {.Visible} {Main.rbnCivil.Checked} {.ucTables1.ConViewOption}"
-        End With
-    End Sub
-
     ' A user's pick: the control has focus as it changes.
     Private Shared Sub Pick(ByVal c As Control)
         Application.DoEvents()
-        c.Focus()
+        ' Under Mono the first try can fail when the focused control was hidden (another view).
+        If Not c.Focus() Then c.Focus()
         If TypeOf c Is RadioButton Then CType(c, RadioButton).Checked = True
     End Sub
 
