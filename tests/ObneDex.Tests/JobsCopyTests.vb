@@ -14,16 +14,16 @@ Public Class JobsCopyTests
         Application.DoEvents()
     End Sub
 
-    ' Runs a job that opens modal boxes and answers them as a user would: a message box with its
-    ' first button, a file dialog with its Save button, any other form through OnForm and then
-    ' Close. Returns the texts of the message boxes.
+    ' Runs a job that opens modal boxes and answers each once shown, as a user would: a message
+    ' box with its first button, a file dialog with its Save button, any other form through
+    ' OnForm and then Close. Returns the texts of the message boxes.
     Private Shared Function Answering(ByVal Job As Action, Optional ByVal OnForm As Action(Of Form) = Nothing) As List(Of String)
         Dim Said As New List(Of String)
         Dim Seen As New HashSet(Of Form)
         Dim T As New Timer With {.Interval = 50}
         AddHandler T.Tick,
             Sub()
-                Dim Boxes = Application.OpenForms.Cast(Of Form).Where(Function(F) F.Modal AndAlso Not Seen.Contains(F)).ToArray
+                Dim Boxes = Application.OpenForms.Cast(Of Form).Where(Function(F) F.Modal AndAlso F.Visible AndAlso Not Seen.Contains(F)).ToArray
                 For Each F In Boxes
                     Dim Text = F.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                     Dim Save As Button = FindButton(F, "Save")

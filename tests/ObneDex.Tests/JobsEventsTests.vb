@@ -51,7 +51,7 @@ Public Class JobsEventsTests
         Dim Seen As New List(Of String)
         Dim T As New Timer With {.Interval = 200}
         AddHandler T.Tick, Sub()
-                               For Each o As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList
+                               For Each o As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible).ToList
                                    Seen.Add(o.Name)
                                    If Reply IsNot Nothing Then Reply(o) Else o.DialogResult = DialogResult.Yes
                                Next

@@ -8,8 +8,15 @@ Public Class JobsMethodTests
     Implements IDisposable
 
     Private Shared ReadOnly Forms As ObneDex.My.MyProject.MyForms = ObneDex.My.MyProject.Forms
-    Private ReadOnly OldFile As String = ObneDex.My.Settings.ZmanimFileName
-    Private ReadOnly OldTable As DataTable = Forms.frmMain.DtZmanim
+    Private ReadOnly OldFile As String
+    Private ReadOnly OldTable As DataTable
+
+    ' Each test begins on the started main window.
+    Public Sub New()
+        Started()
+        OldFile = ObneDex.My.Settings.ZmanimFileName
+        OldTable = Forms.frmMain.DtZmanim
+    End Sub
 
     ' Other tests find the method file and table as they were.
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -44,7 +51,7 @@ Public Class JobsMethodTests
         Dim T As New Timer With {.Interval = 100}
         AddHandler T.Tick, Sub()
                                For Each F As Form In Application.OpenForms
-                                   If F.GetType.Name = "MessageBoxForm" Then T.Stop() : F.Close() : Exit For
+                                   If F.GetType.Name = "MessageBoxForm" AndAlso F.Visible Then T.Stop() : F.Close() : Exit For
                                Next
                            End Sub
         T.Start()

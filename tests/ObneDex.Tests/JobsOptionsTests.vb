@@ -40,7 +40,7 @@ Public Class JobsOptionsTests
         Dim T As New Timer With {.Interval = 200}
         AddHandler T.Tick, Sub()
                                For Each o As Form In Application.OpenForms.Cast(Of Form).ToList
-                                   If o IsNot Main AndAlso o IsNot ObneDex.My.MyProject.Forms.frmOptions Then Seen.Add(o.Name) : o.Close()
+                                   If o.Visible AndAlso o IsNot Main AndAlso o IsNot ObneDex.My.MyProject.Forms.frmOptions Then Seen.Add(o.Name) : o.Close()
                                Next
                            End Sub
         T.Start()

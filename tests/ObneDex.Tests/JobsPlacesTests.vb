@@ -6,6 +6,11 @@ Imports Settings = ObneDex.My.MySettings
 ' Jobs J26-J30: the day-description topics and the places, through the program's own forms.
 Public Class JobsPlacesTests
 
+    ' Each test begins on the started main window.
+    Public Sub New()
+        Started()
+    End Sub
+
     Private Shared ReadOnly Property Main As frmMain
         Get
             Return ObneDex.My.MyProject.Forms.frmMain

@@ -5,6 +5,11 @@ Imports Settings = ObneDex.My.MySettings
 ' The program's mended joins. These create forms, so they run under xvfb-run.
 Public Class ProgramJoinTests
 
+    ' Each test begins on the started main window.
+    Public Sub New()
+        Started()
+    End Sub
+
     ' What a user's click does: the control's page is shown, the control has focus, and it checks.
     Private Shared Sub UserCheck(ByVal f As frmOptions, ByVal c As Object)
         Dim p As Control = c.Parent
