@@ -10,10 +10,15 @@ Public Class JobsEventsTests
     Private Shared ReadOnly Property Main As frmMain = ObneDex.My.MyProject.Forms.frmMain
     Private Shared ReadOnly Property Ev As ucPrivateEvents = Main.ucAlarms1.ucEvents1
 
-    ' Back to editing and to the weekly view, for other tests.
+    Private Shared Before As Civil_Date, BeforePeriod As Byte
+
+    ' Back to editing, to the day and the view before, for other tests.
     Public Sub Dispose() Implements IDisposable.Dispose
         UserCheck(Main.ucAlarms1.rbnEdit)
-        Main.conPeriod = 1
+        Main.conLicense_Stage = 2
+        Main.ConCivilDate = Before
+        Main.conLicense_Stage = 0
+        Main.conPeriod = BeforePeriod
     End Sub
 
     ' The started main window (stage 2 for the start only, so its date clamp shows no box) on the
@@ -25,10 +30,15 @@ Public Class JobsEventsTests
             Next
             AddHandler Application.ThreadException, Sub(o, e) Return
             Main.conLicense_Stage = 2
-            Main.Show()
+            ' A box the start shows (a saved place other tests left unknown) is answered.
+            Answered(Sub() Main.Show())
             Application.DoEvents()
             Main.conLicense_Stage = 0
         End If
+        ' The program's folder, as the start sets it (other tests move MainPath).
+        MainPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "\"
+        IO.Directory.CreateDirectory(MainPath & "Media")
+        Before = Main.ConCivilDate : BeforePeriod = Main.conPeriod
         Main.conPeriod = 4
         Main.ConCivilDate = CivilDate(2013, 5, 1, 10)
         SaveSimpleDataTable(File(Name), CreateNewTable(Name))
@@ -56,6 +66,11 @@ Public Class JobsEventsTests
         c.Focus()
         c.Checked = Value
     End Sub
+
+    ' A private handler or method, as its button or key runs it.
+    Private Shared Function Press(ByVal o As Object, ByVal Name As String, ParamArray Args() As Object) As Object
+        Return o.GetType.GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, If(Args.Length = 0, {Nothing, EventArgs.Empty}, Args))
+    End Function
 
     ' Runs Act and answers each dialog it opens: Reply, else Yes. Returns their names.
     Private Shared Function Answered(ByVal Act As Action, Optional ByVal Reply As Action(Of Form) = Nothing) As List(Of String)
@@ -86,9 +101,9 @@ Public Class JobsEventsTests
         Return String.Join("|", DtPrivateEvents.Rows.Cast(Of DataRow).Select(Function(R) String.Join(" ", Cols.Select(Function(c) R(c).ToString))))
     End Function
 
-    Private Shared Sub Tick()
-        Answered(Sub() GetType(frmMain).GetMethod("tmrCalendar_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {Nothing, EventArgs.Empty}))
-    End Sub
+    Private Shared Function Tick() As List(Of String)
+        Return Answered(Sub() Press(Main, "tmrCalendar_Tick"))
+    End Function
 
     <Fact>
     Public Sub J41_SimulationFindsTheEventAndRealTimeStopsAt2020()
@@ -108,7 +123,7 @@ Public Class JobsEventsTests
         Assert.EndsWith("Media\t.wav", Amp1.prPlayListFiles(0))
         ' Real time at the free stage: today is past its limit, so a box, 2020-01-01 and no timer.
         UserCheck(Main.ucAlarms1.rbnRealTime)
-        Assert.Single(Answered(AddressOf Tick))
+        Assert.Single(Tick())
         Assert.Equal("2020 1 1", $"{Main.ConCivilDate.Year} {Main.ConCivilDate.Month} {Main.ConCivilDate.Day}")
         Assert.False(Main.tmrCalendar.Enabled)
         UserCheck(Main.ucAlarms1.rbnEdit)
@@ -175,7 +190,7 @@ Public Class JobsEventsTests
         Assert.Equal("Bell", OpenPrivateEventsTable(File("J44")).Rows(0)("EventText"))
         ' New: asked to save the changed file (Yes), then the new table's name.
         Add("Gong", 0)
-        Dim Seen = Answered(Sub() Ev.GetType.GetMethod("tsbNew_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ev, {Nothing, EventArgs.Empty}),
+        Dim Seen = Answered(Sub() Press(Ev, "tsbNew_Click"),
                             Sub(f)
                                 If f.Controls.OfType(Of TextBox).Any Then f.Controls.OfType(Of TextBox).First.Text = "J44b"
                                 f.DialogResult = If(f.Controls.OfType(Of TextBox).Any, DialogResult.OK, DialogResult.Yes)
@@ -192,9 +207,8 @@ Public Class JobsEventsTests
         Opened("J45")
         ' Mono gives the hidden menu's shortcut keys to no item; the window passes them on (Ctrl+L
         ' has an empty item, Ctrl+Q itself would end the test run).
-        Dim Key = Function(k As Keys) CBool(GetType(frmMain).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {New Message, k}))
-        Assert.True(Key(Keys.Control Or Keys.L))
-        Assert.False(Key(Keys.Control Or Keys.K))
+        Assert.True(Press(Main, "ProcessCmdKey", New Message, Keys.Control Or Keys.L))
+        Assert.False(Press(Main, "ProcessCmdKey", New Message, Keys.Control Or Keys.K))
         Add("Bell", 2)
         Ev.tsbOKClick()
         ' A new start binds the saved file before its events view is first shown (Me_Load_Sub).
@@ -217,6 +231,6 @@ Public Class JobsEventsTests
     Public Sub J46_TheHiddenSpecialButtonsCallShowsTheDaysZmanim()
         Opened("J46")
         Assert.False(Main.btnSpecial.Visible)
-        Assert.Single(Answered(Sub() GetType(frmMain).GetMethod("btnSpecial_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {Nothing, EventArgs.Empty})))
+        Assert.Single(Answered(Sub() Press(Main, "btnSpecial_Click")))
     End Sub
 End Class
