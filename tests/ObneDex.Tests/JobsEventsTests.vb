@@ -46,6 +46,11 @@ Public Class JobsEventsTests
         c.Checked = Value
     End Sub
 
+    ' A private handler or method, as its button or key runs it.
+    Private Shared Function Press(ByVal o As Object, ByVal Name As String, ParamArray Args() As Object) As Object
+        Return o.GetType.GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, If(Args.Length = 0, {Nothing, EventArgs.Empty}, Args))
+    End Function
+
     ' Runs Act and answers each dialog it opens: Reply, else Yes. Returns their names.
     Private Shared Function Answered(ByVal Act As Action, Optional ByVal Reply As Action(Of Form) = Nothing) As List(Of String)
         Dim Seen As New List(Of String)
@@ -75,9 +80,9 @@ Public Class JobsEventsTests
         Return String.Join("|", DtPrivateEvents.Rows.Cast(Of DataRow).Select(Function(R) String.Join(" ", Cols.Select(Function(c) R(c).ToString))))
     End Function
 
-    Private Shared Sub Tick()
-        Answered(Sub() GetType(frmMain).GetMethod("tmrCalendar_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {Nothing, EventArgs.Empty}))
-    End Sub
+    Private Shared Function Tick() As List(Of String)
+        Return Answered(Sub() Press(Main, "tmrCalendar_Tick"))
+    End Function
 
     <Fact>
     Public Sub J41_SimulationFindsTheEventAndRealTimeStopsAt2020()
@@ -97,7 +102,7 @@ Public Class JobsEventsTests
         Assert.EndsWith("Media\t.wav", Amp1.prPlayListFiles(0))
         ' Real time at the free stage: today is past its limit, so a box, 2020-01-01 and no timer.
         UserCheck(Main.ucAlarms1.rbnRealTime)
-        Assert.Single(Answered(AddressOf Tick))
+        Assert.Single(Tick())
         Assert.Equal("2020 1 1", $"{Main.ConCivilDate.Year} {Main.ConCivilDate.Month} {Main.ConCivilDate.Day}")
         Assert.False(Main.tmrCalendar.Enabled)
         UserCheck(Main.ucAlarms1.rbnEdit)
@@ -164,7 +169,7 @@ Public Class JobsEventsTests
         Assert.Equal("Bell", OpenPrivateEventsTable(File("J44")).Rows(0)("EventText"))
         ' New: asked to save the changed file (Yes), then the new table's name.
         Add("Gong", 0)
-        Dim Seen = Answered(Sub() Ev.GetType.GetMethod("tsbNew_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ev, {Nothing, EventArgs.Empty}),
+        Dim Seen = Answered(Sub() Press(Ev, "tsbNew_Click"),
                             Sub(f)
                                 If f.Controls.OfType(Of TextBox).Any Then f.Controls.OfType(Of TextBox).First.Text = "J44b"
                                 f.DialogResult = If(f.Controls.OfType(Of TextBox).Any, DialogResult.OK, DialogResult.Yes)
@@ -181,9 +186,8 @@ Public Class JobsEventsTests
         Opened("J45")
         ' Mono gives the hidden menu's shortcut keys to no item; the window passes them on (Ctrl+L
         ' has an empty item, Ctrl+Q itself would end the test run).
-        Dim Key = Function(k As Keys) CBool(GetType(frmMain).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {New Message, k}))
-        Assert.True(Key(Keys.Control Or Keys.L))
-        Assert.False(Key(Keys.Control Or Keys.K))
+        Assert.True(Press(Main, "ProcessCmdKey", New Message, Keys.Control Or Keys.L))
+        Assert.False(Press(Main, "ProcessCmdKey", New Message, Keys.Control Or Keys.K))
         Add("Bell", 2)
         Ev.tsbOKClick()
         ' A new start binds the saved file before its events view is first shown (Me_Load_Sub).
@@ -206,6 +210,6 @@ Public Class JobsEventsTests
     Public Sub J46_TheHiddenSpecialButtonsCallShowsTheDaysZmanim()
         Opened("J46")
         Assert.False(Main.btnSpecial.Visible)
-        Assert.Single(Answered(Sub() GetType(frmMain).GetMethod("btnSpecial_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, {Nothing, EventArgs.Empty})))
+        Assert.Single(Answered(Sub() Press(Main, "btnSpecial_Click")))
     End Sub
 End Class
