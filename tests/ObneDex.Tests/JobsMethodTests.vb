@@ -59,13 +59,7 @@ Public Class JobsMethodTests
 
     ' A user's click on an Options button: its page is shown first.
     Private Shared Sub Click(ByVal f As frmOptions, ByVal b As Button)
-        Dim p As Control = b.Parent
-        Do Until TypeOf p Is TabPage
-            p = p.Parent
-        Loop
-        f.Tc1.SelectedTab = p
-        f.Show()
-        Application.DoEvents()
+        ShowPageOf(f, b)
         b.PerformClick()
     End Sub
 

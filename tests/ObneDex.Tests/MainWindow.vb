@@ -53,4 +53,14 @@ Friend Module MainWindow
         Application.DoEvents()
         Thrown.Clear()
     End Sub
+    ' Options shows the page that holds the control, as a user's click needs.
+    Friend Sub ShowPageOf(ByVal f As frmOptions, ByVal c As Control)
+        Dim p As Control = c.Parent
+        Do Until TypeOf p Is TabPage
+            p = p.Parent
+        Loop
+        f.Tc1.SelectedTab = p
+        f.Show()
+        Application.DoEvents()
+    End Sub
 End Module

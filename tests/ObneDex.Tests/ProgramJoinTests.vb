@@ -12,13 +12,7 @@ Public Class ProgramJoinTests
 
     ' What a user's click does: the control's page is shown, the control has focus, and it checks.
     Private Shared Sub UserCheck(ByVal f As frmOptions, ByVal c As Object)
-        Dim p As Control = c.Parent
-        Do Until TypeOf p Is TabPage
-            p = p.Parent
-        Loop
-        f.Tc1.SelectedTab = p
-        f.Show()
-        Application.DoEvents()
+        ShowPageOf(f, c)
         c.Focus()
         c.Checked = Not c.Checked
     End Sub
