@@ -339,7 +339,7 @@ Public Class FrmEditZmanimTable
         UpdateTitle()
         ' This replaces the table object. Controls still point at the old table until
         ' RefreshBinding below.
-        frmMain.DtZmanim = CreateNewDtZmanim(IsChool(frmMain.conLocation))
+        frmMain.conDtZmanim = CreateNewDtZmanim(IsChool(frmMain.conLocation))
         RefreshBinding()
 
     End Sub
@@ -388,6 +388,9 @@ Public Class FrmEditZmanimTable
             txtBaseTime.DataBindings.Add(New Binding("Text", frmMain.DtZmanim, "BaseTime_Properties", True, dum))
             txtRelativeHoursAddition.DataBindings.Clear()
             txtRelativeHoursAddition.DataBindings.Add(New Binding("Text", frmMain.DtZmanim, "RelativeHoursAddition", True, dum))
+            ' Mono's constructor drops formattingEnabled, and without it a text that does not parse
+            ' yet ("-") throws instead of leaving the row as it was.
+            txtRelativeHoursAddition.DataBindings(0).FormattingEnabled = True
             txtStartTime.DataBindings.Clear()
             txtStartTime.DataBindings.Add(New Binding("Text", frmMain.DtZmanim, "StartTime_Properties", True, dum))
             txtEndTime.DataBindings.Clear()
@@ -396,6 +399,7 @@ Public Class FrmEditZmanimTable
             nudRelHoursForDay.DataBindings.Add(New Binding("Text", frmMain.DtZmanim, "RelHoursForDay", True, dum))
             txtFixedMinutesAddition.DataBindings.Clear()
             txtFixedMinutesAddition.DataBindings.Add(New Binding("Text", frmMain.DtZmanim, "FixedMinutesAddition", True, dum))
+            txtFixedMinutesAddition.DataBindings(0).FormattingEnabled = True
 
             txtViewOption.DataBindings.Clear()
             txtViewOption.DataBindings.Add(New Binding("Text", frmMain.DtZmanim, "ViewOption", True, dum))
@@ -455,7 +459,7 @@ Public Class FrmEditZmanimTable
     Public Function GetFilenameForSaveAs(ByVal FileName As String, ByVal Filter As String, ByVal InitialDirectory As String) As String
 
         With SaveFileDialog1
-            .InitialDirectory = InitialDirectory
+            .InitialDirectory = InitialDirectory.Replace("\"c, IO.Path.DirectorySeparatorChar)
             ' For example, Filter "UniZman" gives "UniZman Files (*.UniZman)|*.UniZman".
             .Filter = Filter + " Files (*." + Filter + ")|*." + Filter
 
@@ -546,7 +550,10 @@ Public Class FrmEditZmanimTable
     End Sub
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbSave.Click
+        Dim I As Integer = lstZmanim.SelectedIndex
         ZmanimTable_Save_Or_Open(MainPath + "ZmanimTables\" + My.Settings.ZmanimFileName, OpenMode.Output, frmMain.DtZmanim, True)
+        ' Mono's list loses its selection when the table is saved.
+        lstZmanim.SelectedIndex = I
         UpdateTitle()
     End Sub
 
@@ -876,7 +883,7 @@ Public Class FrmEditZmanimTable
 
     End Sub
 
-    Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFixedMinutesAddition.KeyPress, txtRelativeHoursAddition.KeyPress
         Dim AllowedChars As String = "0123456789.-"
         If e.KeyChar = "." Then
         Else

@@ -466,7 +466,7 @@ Public Class FrmLocationsList
                 End If
                 ' For example, with InitialDirectory "C:\Z\GeneralData" and file
                 ' "C:\Z\GeneralData\a.Plc", the stored name is "\a.Plc".
-                My.Settings.LocationFileName = .FileName.Replace(.InitialDirectory, "")
+                My.Settings.LocationFileName = .FileName.Replace(.InitialDirectory, "").TrimStart(IO.Path.DirectorySeparatorChar)
                 SaveSimpleDataTable(.FileName, ModPublics.DtLocations)
                 LocationTableChanged = False
                 UpdateTitle()

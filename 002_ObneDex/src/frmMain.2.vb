@@ -272,7 +272,7 @@ Partial Public Class frmMain
 
             ' If the day is the same, the code stops here, so no table is rebuilt and no limit
             ' message is shown again.
-            If CivilDateToJD(myCivilDate, conLocation.nTimeZone) = SelJd Then Exit Property
+            If CivilDateToJD(myCivilDate, conLocation.nTimeZone) = CivilDateToJD(Value, conLocation.nTimeZone) Then Exit Property
 
             ' The license limits run first. The bounds below test the original SelJd, not the
             ' clamped value, so when both apply the bounds below win.

@@ -424,6 +424,11 @@ Partial Public Class frmMain
         ucWeeklyCal1.ucTables1.dgTable.ColumnHeadersDefaultCellStyle.Font = New Font("Microsoft Sans Serif", My.Settings.ucWeekly_FontSize)
         ucMonthlyCal1.ucTables1.dgTable.ColumnHeadersDefaultCellStyle.Font = New Font("Microsoft Sans Serif", My.Settings.ucMnthly_FontSize)
         ucYearlyCal1.ucTables1.dgTable.ColumnHeadersDefaultCellStyle.Font = New Font("Microsoft Sans Serif", My.Settings.ucYearly_FontSize)
+        ' Mono does not resize the headers for the restored font, and draws no text in a header
+        ' lower than it (ucTables sizes the rows the same way).
+        For Each dg As DataGridView In {ucDailyCal1.ucTables1.dgTable, ucWeeklyCal1.ucTables1.dgTable, ucMonthlyCal1.ucTables1.dgTable, ucYearlyCal1.ucTables1.dgTable}
+            dg.ColumnHeadersHeight = dg.ColumnHeadersDefaultCellStyle.Font.Height + 8
+        Next
 
         ' ModLicence
         Read_UserName_Email_ManagerCode_From_Registry(conMode)

@@ -24,6 +24,8 @@ Module modZmanim
             ' Filter is an extension without a dot. For example, "xml" gives "xml Files
             ' (*.xml)|*.xml".
             .Filter = Filter & " Files (*." & Filter & ")|*." & Filter
+            ' The shipped methods end in .UniZman and .Unizman, and Mono's dialog minds the case.
+            .Filter &= ";*." & StrConv(Filter, VbStrConv.ProperCase)
 
             .InitialDirectory = InitialDirectory
             .FileName = FileName

@@ -814,7 +814,8 @@ Public Class ucPrivateEvents
                 dd = dd + ModPublics.Amp1.GetAudioDuration(ModPublics.MainPath & "Media\" + lstFileNames.Items(i))
             Next
         End With
-        lblAlarmDuration.Text = dd.ToString
+        ' The bound column holds whole seconds, and Mono throws on a fraction.
+        lblAlarmDuration.Text = CInt(dd).ToString
 
 
     End Sub
@@ -825,7 +826,7 @@ Public Class ucPrivateEvents
             Dim tmpStr As String = lstFileNames.Items.Item(d)
             ' Subtracts the removed file's duration from the shown total rather than summing
             ' again.
-            lblAlarmDuration.Text = (Val(lblAlarmDuration.Text) - ModPublics.Amp1.GetAudioDuration(ModPublics.MainPath & "Media\" & tmpStr)).ToString
+            lblAlarmDuration.Text = CInt(Val(lblAlarmDuration.Text) - ModPublics.Amp1.GetAudioDuration(ModPublics.MainPath & "Media\" & tmpStr)).ToString
             lstFileNames.Items.RemoveAt(d)
             RefreshTxtFileName()
         End If

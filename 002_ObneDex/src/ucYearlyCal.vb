@@ -1021,7 +1021,9 @@ Public Class ucYearlyCal
                     .conPeriod = ucOneDay.Period.Yearly
                     .conForeColor = Sel_Fore_Color
                     .BackColor = Sel_Back_Color
-                    .conIsMaxLetterSize = False
+                    ' Each cell shows its day alone: the Hebrew letter or the civil number.
+                    .conIsMaxLetterSize = True
+                    .conHebAndCivil = False
                     .ShowPrivateEvents = False
                 End With
             Next

@@ -30,7 +30,7 @@ Public Class JobsEventsTests
     End Function
 
     ' A WAV of the given seconds in the Media folder (8000 bytes a second).
-    Private Shared Sub Wav(ByVal Name As String, ByVal Seconds As Integer)
+    Private Shared Sub Wav(ByVal Name As String, ByVal Seconds As Single)
         Dim Size As Integer = 8000 * Seconds
         Using w As New IO.BinaryWriter(IO.File.Create(MainPath & "Media\" & Name))
             w.Write("RIFF".ToCharArray) : w.Write(36 + Size) : w.Write("WAVEfmt ".ToCharArray) : w.Write(16)
@@ -134,8 +134,9 @@ Public Class JobsEventsTests
     Public Sub J43_AudioFilesPlayAndAPictureShows()
         Opened("J43")
         Add("Bell", 0)
-        Wav("a.wav", 2) : Wav("b.wav", 1)
-        ' The two files btnAddAudio took, joined into the event's list; then one deleted.
+        Wav("a.wav", 2.5) : Wav("b.wav", 1)
+        ' The two files btnAddAudio took, joined into the event's list; then one deleted. The
+        ' event keeps whole seconds (60 - 2.5 rounds to even).
         Ev.lstFileNames.Items.AddRange({"a.wav", "b.wav"}) : Ev.RefreshTxtFileName()
         Ev.lstFileNames.SelectedIndex = 0
         Ev.btnDeleteAudio.PerformClick()

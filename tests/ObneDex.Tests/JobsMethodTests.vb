@@ -91,6 +91,10 @@ Public Class JobsMethodTests
         f.tsbCopy.PerformClick()
         f.tsbPaste.PerformClick()
         Assert.Equal(Names(2), Names(1))
+        ' Minutes typed from "-" on: the row keeps its value until the text parses.
+        f.txtFixedMinutesAddition.Text = "-"
+        f.txtFixedMinutesAddition.Text = "-40"
+        Assert.Equal(-40.0, CDbl(Forms.frmMain.DtZmanim.Rows(f.lstZmanim.SelectedIndex)("FixedMinutesAddition")))
         ' Closing a changed table asks to save; any answer but Yes reloads it from its file.
         Assert.True(ZmanimTableChangedDll)
         DismissNextBox()
@@ -104,8 +108,13 @@ Public Class JobsMethodTests
         f.tsbNew.PerformClick()
         Assert.Equal("New Zmanim Table.UniZman", ObneDex.My.Settings.ZmanimFileName)
         Assert.Equal({"New Zman"}, Names)
+        ' Apply shows the new table alone in the views.
+        f.tsbApply.PerformClick()
+        Assert.Same(Forms.frmMain.DtZmanim, Forms.frmMain.ucDailyCal1.conDtZmanim)
         f.tsbSave.PerformClick()
         Assert.Single(GetDtZmanim("New Zmanim Table.UniZman").Rows)
+        ' The row stays selected, so the name can be typed on.
+        Assert.Equal(0, f.lstZmanim.SelectedIndex)
         ' Open refills the same table from its file, then rebinds.
         ZmanimTable_Save_Or_Open(MainPath & "ZmanimTables\Ashkenazi.UniZman", OpenMode.Input, Forms.frmMain.DtZmanim, True)
         GetType(FrmEditZmanimTable).GetMethod("RefreshBinding", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)

@@ -138,6 +138,16 @@ Public Class JobsPlacesTests
         Assert.Equal(4, L.DG1.Rows.Count)
         Assert.Contains("Manchester", PlacesFile())
         L.tsbSave.PerformClick()
+        ' Save As a name typed into Mono's dialog, which opens in GeneralData: the name is kept
+        ' without a folder, so the next Open starts in GeneralData again.
+        Dim Part = Function(Name As String) CType(GetType(FileDialog).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(L.SaveFileDialog1), Control)
+        WhenShown(Part("fileNameComboBox").FindForm, Sub()
+                                                         Part("fileNameComboBox").Text = "Mine.Plc"
+                                                         CType(Part("openSaveButton"), Button).PerformClick()
+                                                     End Sub)
+        IO.File.Delete(MainPath & "GeneralData/Mine.Plc")
+        L.tsbSaveAs.PerformClick()
+        Assert.Equal("Mine.Plc", Settings.Default.LocationFileName)
         ' Apply with no row chosen (the filter cleared the choice) keeps the place.
         Dim Before As String = Main.conLocation.EngName
         L.tsCmbSortRegion.SelectedItem = "Israel"

@@ -91,6 +91,18 @@ Public Class JobsViewsTests
             EachViewOption(3, Main.ucYearlyCal1.ucTables1)
         Next
         Assert.StartsWith("2013 / תשע״ג-תשע״ד", Main.ucYearlyCal1.lblYear.Text)
+        ' Each day's cell shows its day: more than its background and frame.
+        Dim Cell As ucOneDay = Main.ucYearlyCal1.DaysArr.Cast(Of ucOneDay).First(Function(d) Not d.conOutOfMonth)
+        Using B As New Drawing.Bitmap(Cell.Width, Cell.Height)
+            Cell.DrawToBitmap(B, New Drawing.Rectangle(0, 0, B.Width, B.Height))
+            Dim Colors As New HashSet(Of Integer)
+            For x As Integer = 0 To B.Width - 1
+                For y As Integer = 0 To B.Height - 1
+                    Colors.Add(B.GetPixel(x, y).ToArgb)
+                Next
+            Next
+            Assert.True(Colors.Count > 3, Colors.Count.ToString)
+        End Using
     End Sub
 
     <Fact>
@@ -147,6 +159,10 @@ Public Class JobsViewsTests
         Main.Dtp1.Value = New Date(2000, 1, 1, 14, 30, 0)
         Assert.Equal(14.5, Main.ConCivilDate.Hours, 3)
         Assert.Contains("02/06/2013 14:30", Main.ucDailyCal1.ucTables1.LblTitle.Text)
+        ' In summer time one hour on is a new moment too.
+        Pick(Main.Dtp1)
+        Main.Dtp1.Value = New Date(2000, 1, 1, 15, 30, 0)
+        Assert.Contains("02/06/2013 15:30", Main.ucDailyCal1.ucTables1.LblTitle.Text)
     End Sub
 
 End Class

@@ -29,6 +29,14 @@ Namespace My
             Next
         End Sub
 
+        Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As Global.Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
+            ' As Windows Forms does on .NET, an error in an event handler is shown in its own error
+            ' dialog and the program goes on, unless the user ends it there. Mono would end it.
+            Using Dlg As New Global.System.Windows.Forms.ThreadExceptionDialog(e.Exception)
+                e.ExitApplication = Dlg.ShowDialog() = Global.System.Windows.Forms.DialogResult.Abort
+            End Using
+        End Sub
+
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
             ' Closing this default instance of frmMain ends the program, per ShutdownStyle.
