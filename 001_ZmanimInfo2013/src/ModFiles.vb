@@ -39,7 +39,8 @@ Public Module ModFiles
             ' system's separator.
             .InitialDirectory = InitialDirectory.Replace("\"c, IO.Path.DirectorySeparatorChar)
             .FileName = FileName
-            .Filter = Extension & " Files (*." & Extension & ")|*." & Extension
+            ' Mono's dialog minds the case of a name, so the shipped World.plc needs its own pattern.
+            .Filter = Extension & " Files (*." & Extension & ")|*." & Extension & ";*." & Extension.ToLower
             If .ShowDialog <> Windows.Forms.DialogResult.OK Then Return ""
             If Not .FileName.Contains(.InitialDirectory) Then
                 If MsgBox(CopyQuestion, MsgBoxStyle.YesNoCancel Or MsgBoxStyle.MsgBoxRtlReading) <> MsgBoxResult.Yes Then Return ""

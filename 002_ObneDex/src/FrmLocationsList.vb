@@ -512,11 +512,18 @@ Public Class FrmLocationsList
 
         ' Set before the header check, so a header click stores -1.
         SelRowIndex = e.RowIndex
-        If e.ColumnIndex = -1 Or e.RowIndex = -1 Then Exit Sub
-        DG1.CurrentCell = DG1.Item(e.ColumnIndex, e.RowIndex)
+        If e.RowIndex = -1 Then Exit Sub
+        ' A click on the row's header makes the row current, as on Windows.
+        DG1.CurrentCell = DG1.Item(Math.Max(e.ColumnIndex, 0), e.RowIndex)
 
         ' The clicked row is made current first so the editor opens on it.
         If e.Button = Windows.Forms.MouseButtons.Right Then frmEditLocationRec.ShowDialog()
+    End Sub
+
+    ' Mono's grid raises no cell event for a click on a row's header; it is handed on here.
+    Private Sub DG1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DG1.MouseClick
+        Dim Hit As DataGridView.HitTestInfo = DG1.HitTest(e.X, e.Y)
+        If Hit.Type = DataGridViewHitTestType.RowHeader Then DG1_CellMouseClick(sender, New DataGridViewCellMouseEventArgs(-1, Hit.RowIndex, e.X, e.Y, e))
     End Sub
 
 End Class 'End of class FrmLocationsList 

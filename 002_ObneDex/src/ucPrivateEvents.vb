@@ -432,9 +432,9 @@ Public Class ucPrivateEvents
             .InitialDirectory = ModPublics.MainPath & "Media\"
             Select Case kind
                 Case "Picture"
-                    .Filter = "Image Files(*.BMP;*.JPG;*.GIF;*.PNG;*.TIF)|*.BMP;*.JPG;*.GIF;*.PNG;*.TIF"
+                    .Filter = "Image Files(*.BMP;*.JPG;*.GIF;*.PNG;*.TIF)|*.BMP;*.JPG;*.GIF;*.PNG;*.TIF;*.bmp;*.jpg;*.gif;*.png;*.tif"
                 Case "Audio"
-                    .Filter = "Audio Files(*.MP3;*.SND;*.WAV;*.WMA;*.WMV)|*.MP3;*.SND;*.WAV;*.WMA;*.WMV"
+                    .Filter = "Audio Files(*.MP3;*.SND;*.WAV;*.WMA;*.WMV)|*.MP3;*.SND;*.WAV;*.WMA;*.WMV;*.mp3;*.snd;*.wav;*.wma;*.wmv"
 
             End Select
             .FileName = fileName
@@ -781,7 +781,7 @@ Public Class ucPrivateEvents
         With fd
             .InitialDirectory = ModPublics.MainPath & "Media\"
             .Multiselect = True
-            .Filter = "Audio Files(*.MP3;*.SND;*.WAV;*.WMA;*.WMV)|*.MP3;*.SND;*.WAV;*.WMA;*.WMV"
+            .Filter = "Audio Files(*.MP3;*.SND;*.WAV;*.WMA;*.WMV)|*.MP3;*.SND;*.WAV;*.WMA;*.WMV;*.mp3;*.snd;*.wav;*.wma;*.wmv"
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
 
                 Dim File As String = .FileName

@@ -148,6 +148,16 @@ Public Class JobsPlacesTests
         IO.File.Delete(MainPath & "GeneralData/Mine.Plc")
         L.tsbSaveAs.PerformClick()
         Assert.Equal("Mine.Plc", Settings.Default.LocationFileName)
+        ' A click on a row's header picks the row that Edit opens.
+        Dim Header As Drawing.Rectangle = L.DG1.GetRowDisplayRectangle(ViewRow("Paris"), False)
+        GetType(Control).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(L.DG1, {New MouseEventArgs(MouseButtons.Left, 1, Header.X + 5, Header.Y + 5, 0)})
+        Dim Opened As String = ""
+        WhenShown(Rec, Sub()
+                           Opened = Rec.txtEnglishName.Text
+                           Rec.btnCancel.PerformClick()
+                       End Sub)
+        L.tsbEdit.PerformClick()
+        Assert.Equal("Paris", Opened)
         ' Apply with no row chosen (the filter cleared the choice) keeps the place.
         Dim Before As String = Main.conLocation.EngName
         L.tsCmbSortRegion.SelectedItem = "Israel"
