@@ -944,7 +944,7 @@ Public Module ModZmanim
     End Function
 
     ' JDE of the March equinox (K=0), June solstice, September equinox or December solstice.
-    Private Function ZmSeasonJDE(ByVal Year As Integer, ByVal K As Integer) As Double
+    Friend Function ZmSeasonJDE(ByVal Year As Integer, ByVal K As Integer) As Double
         Dim Y As Double = (Year - 2000) / 1000
         Dim C()() As Double = {New Double() {2451623.80984, 365242.37404, 0.05169, -0.00411, -0.00057},
                                New Double() {2451716.56767, 365241.62603, 0.00325, 0.00888, -0.0003},

@@ -21,11 +21,6 @@ Public Class cContent
     Private Const EpochJD As Double = 347996.25
     Private Const JmtHours As Double = 35.2354 / 15
 
-    ' Periodic terms of the equinox and solstice formula (Meeus, Astronomical Algorithms, ch. 27).
-    Private ReadOnly SeasonA() As Integer = {485, 203, 199, 182, 156, 136, 77, 74, 70, 58, 52, 50, 45, 44, 29, 18, 17, 16, 14, 12, 12, 12, 9, 8}
-    Private ReadOnly SeasonB() As Double = {324.96, 337.23, 342.08, 27.85, 73.14, 171.52, 222.54, 296.72, 243.58, 119.81, 297.17, 21.02, 247.54, 325.15, 60.93, 155.12, 288.79, 198.04, 199.76, 95.39, 287.11, 320.81, 227.73, 15.45}
-    Private ReadOnly SeasonC() As Double = {1934.136, 32964.467, 20.186, 445267.112, 45036.886, 22518.443, 65928.934, 3034.906, 9037.513, 33718.147, 150.678, 2281.226, 29929.562, 31555.956, 4443.417, 67555.328, 4562.452, 62894.029, 31436.921, 14577.848, 31931.756, 34777.259, 1222.114, 16859.074}
-
     Private ReadOnly EngHebMonths() As String = {"Tishrei", "Heshvan", "Kislev", "Tevet", "Shevat", "Adar", "Adar I", "Adar II", "Nisan", "Iyar", "Sivan", "Tammuz", "Av", "Elul"}
     Private ReadOnly FreHebMonths() As String = {"Tichri", "Hechvan", "Kislev", "Tévet", "Chevat", "Adar", "Adar I", "Adar II", "Nissan", "Iyar", "Sivan", "Tamouz", "Av", "Eloul"}
     Private ReadOnly FreDays() As String = {"Dimanche", "Lundi", "Mardi", "Mercredi", "Jeudi", "Vendredi", "Chabbat"}
@@ -568,21 +563,7 @@ Public Class cContent
     ' Season 0..3: the March equinox, the June solstice, the September equinox, the December
     ' solstice of the civil year, in UT.
     Private Function SeasonJD(ByVal Year As Integer, ByVal Season As Integer) As Double
-        Dim Y As Double = (Year - 2000) / 1000
-        Dim J0 As Double
-        Select Case Season
-            Case 0 : J0 = 2451623.80984 + 365242.37404 * Y + 0.05169 * Y ^ 2 - 0.00411 * Y ^ 3 - 0.00057 * Y ^ 4
-            Case 1 : J0 = 2451716.56767 + 365241.62603 * Y + 0.00325 * Y ^ 2 + 0.00888 * Y ^ 3 - 0.0003 * Y ^ 4
-            Case 2 : J0 = 2451810.21715 + 365242.01767 * Y - 0.11575 * Y ^ 2 + 0.00337 * Y ^ 3 + 0.00078 * Y ^ 4
-            Case Else : J0 = 2451900.05952 + 365242.74049 * Y - 0.06223 * Y ^ 2 - 0.00823 * Y ^ 3 + 0.00032 * Y ^ 4
-        End Select
-        Dim T As Double = (J0 - 2451545) / 36525
-        Dim W As Double = (35999.373 * T - 2.47) * Math.PI / 180
-        Dim S As Double = 0
-        For i As Integer = 0 To SeasonA.Length - 1
-            S += SeasonA(i) * Math.Cos((SeasonB(i) + SeasonC(i) * T) * Math.PI / 180)
-        Next
-        Dim JDE As Double = J0 + 0.00001 * S / (1 + 0.0334 * Math.Cos(W) + 0.0007 * Math.Cos(2 * W))
+        Dim JDE As Double = ZmSeasonJDE(Year, Season)
         Return JDE - DeltaT(JDE) / 86400
     End Function
 
