@@ -400,7 +400,7 @@ Public Class FrmEditBaseZman
     ''' <remarks></remarks>
     Public Sub SignSelectType()
         Dim str As String = SelBaseTime.Type
-        For Each RadioButton In Me.Controls
+        For Each RadioButton In pnlTypesList.Controls
             If RadioButton.GetType Is GetType(RadioButton) Then
                 RadioButton.checked = (RadioButton.Tag = str)
             End If
