@@ -54,6 +54,9 @@ Public Class FrmLocationsList
             Case eLanguage.Hebrew
                 LangStr = "Hebrew"
                 PlaceName = TP.HebName
+            Case Else
+                LangStr = "English"
+                PlaceName = TP.EngName
         End Select
         For x As Short = 0 To DG1.Rows.Count - 1
             If DG1.Item(LangStr, x).Value = PlaceName Then
@@ -299,7 +302,9 @@ Public Class FrmLocationsList
 
             ' Column width is six times the width of "A" in the grid font. For example, if "A"
             ' measures 8 px, each column is 48 px.
-            OneLine = CreateGraphics.MeasureString("A", DG1.Font)
+            Using g As System.Drawing.Graphics = CreateGraphics()
+                OneLine = g.MeasureString("A", DG1.Font)
+            End Using
 
             Dim ColName As String
             For x As Short = 0 To 4
@@ -366,6 +371,7 @@ Public Class FrmLocationsList
 
     Private Sub tsbDeletePlace_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbDeleteLocation.Click
         Dim rAns As Integer
+        If SelRowIndex < 0 Then Exit Sub
         If Not InterfaceLanguage = eLanguage.Hebrew Then
             ' Requires SelRowIndex to be a valid row of the filtered view.
             rAns = MsgBox("The select location will delete!", MsgBoxStyle.YesNo, dvLocations.Item(SelRowIndex).Item("English"))
@@ -398,14 +404,14 @@ Public Class FrmLocationsList
     End Sub
 
     Private Sub tsbNew_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbNew.Click
-        ' Offers to save before every row is cleared. The title is refreshed before the flag is
-        ' set, so it still shows the earlier state.
+        ' Offers to save before every row is cleared. The title is refreshed after the flag is
+        ' set, so it shows the new state.
         AlramAboutChange()
-        UpdateTitle()
         ModPublics.DtLocations.Rows.Clear()
 
         LocationTableChanged = True
         RefreshBinding()
+        UpdateTitle()
     End Sub
 
     ''' <summary>
@@ -459,8 +465,8 @@ Public Class FrmLocationsList
             .Filter = "Locations Files (*.Plc)|*.Plc"
             .InitialDirectory = MainPath + "GeneralData"
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
-                ' The check is a case-sensitive substring match on the chosen path.
-                If Not .FileName.Contains(.InitialDirectory) Then
+                ' The check is a case-sensitive prefix match on the chosen path.
+                If Not .FileName.StartsWith(.InitialDirectory + IO.Path.DirectorySeparatorChar, StringComparison.Ordinal) Then
                     MsgBox("שמור רק בספריה שנבחרה")
                     Exit Sub
                 End If
@@ -494,6 +500,7 @@ Public Class FrmLocationsList
     End Sub
 
     Private Sub tsbEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbEdit.Click
+        If SelRowIndex < 0 Then Exit Sub
         frmEditLocationRec.ShowDialog()
     End Sub
 

@@ -163,6 +163,10 @@ Public Class JobsPlacesTests
         L.tsCmbSortRegion.SelectedItem = "Israel"
         L.tsbApply.PerformClick()
         Assert.Equal(Before, Main.conLocation.EngName)
+        ' So does Delete: it asks nothing and deletes nothing.
+        Dim Places As Integer = DtLocations.Rows.Count
+        L.tsbDeleteLocation.PerformClick()
+        Assert.Equal(Places, DtLocations.Rows.Count)
         ' A double-click picks the row into the main window and closes the list.
         L.GetType.GetMethod("DG1_CellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(L, {L.DG1, New DataGridViewCellEventArgs(0, ViewRow("Haifa"))})
         Assert.Equal("Haifa", Main.conLocation.EngName)
