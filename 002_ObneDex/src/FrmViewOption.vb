@@ -101,6 +101,24 @@ Public Class FrmViewOption
         RadioButton73.Tag = "12h Closest minute Plus Sign"
         RadioButton74.Tag = "24h Closest minute Plus Sign"
         RadioButton77.Tag = "Pirke Avot"
+        For Each t As Windows.Forms.TabPage In tcViewOption.TabPages
+            For Each o As Object In t.Controls
+                If o.GetType.ToString = GetType(RadioButton).ToString Then
+                    AddHandler DirectCast(o, RadioButton).CheckedChanged, AddressOf rbnObjCheckedChanged
+                End If
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Runs when a button becomes checked from the keyboard or the mouse, and records it the
+    ''' same way as a click.
+    ''' </summary>
+    Private Sub rbnObjCheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim rb As RadioButton = DirectCast(sender, RadioButton)
+        If rb.Checked AndAlso rb.Focused Then
+            rbnObjMouseUp(sender, Nothing)
+        End If
     End Sub
 
     ''' <summary>
@@ -109,6 +127,7 @@ Public Class FrmViewOption
     ''' so only one option in the dialog stays checked.
     ''' </summary>
     Private Sub rbnObjMouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If Not DirectCast(sender, RadioButton).Checked Then Exit Sub
         For Each t As Windows.Forms.TabPage In tcViewOption.TabPages
             For Each o As Object In t.Controls
                 ' The test compares exact type names, so it matches RadioButton only, not a
@@ -376,9 +395,9 @@ Public Class FrmViewOption
             End If
             For Each CurrentControl As Object In CurrentTabPage.Controls
                 If CurrentControl.GetType.ToString = GetType(RadioButton).ToString Then
-                    ' The match uses the tag alone, not the tab. Tags that appear on both the
-                    ' Hebrew and Civil pages, such as "Year" or "Month", match on each page.
-                    If ViewOptionProperty = CurrentControl.tag Then
+                    ' The match uses the tag and the page tag, so tags that appear on both the
+                    ' Hebrew and Civil pages, such as "Year" or "Month", match on one page only.
+                    If ViewOptionProperty = CurrentControl.tag AndAlso ViewOptionClass = CurrentTabPage.Tag Then
                         CurrentControl.Checked = True
                     Else
                         CurrentControl.Checked = False

@@ -149,6 +149,8 @@ Public Class JobsMethodTests
         With Forms.FrmViewOption
             .Show()
             .tcViewOption.SelectedTab = .tpHebrew
+            ' A press captures the mouse, so the release clicks (and checks) the button.
+            .RadioButton04.Capture = True
             GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(.RadioButton04, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
             .btnOK.PerformClick()
         End With
