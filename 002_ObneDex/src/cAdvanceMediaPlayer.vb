@@ -61,7 +61,7 @@ Public Class cAdvanceMediaPlayer
         Dim hr As Integer
         If mediaPosition IsNot Nothing Then
             hr = mediaPosition.get_CurrentPosition(Media_Position)
-            If isLoop Then
+            If isLoop AndAlso PlayIndex >= 0 Then
                 If Media_Position >= Val(dtPlayList.Rows(PlayIndex)(strDuration)) Then
                     Play()
                 End If
@@ -198,9 +198,10 @@ Public Class cAdvanceMediaPlayer
     ''' </summary>
     Public Function GetAudioDuration(ByVal FileName As String) As Single
         Dim hr = 0
-        Dim startSeconds As Integer = Now.TimeOfDay.TotalSeconds
+        Dim startTime As Date = Now
 
         Dim dblDuration As Double = 0
+        If Not IO.File.Exists(FileName) Then Return 0
         OpenMediaFile(FileName, 90)
 
         hr = mediaPosition.put_CurrentPosition(0)
@@ -216,7 +217,7 @@ Public Class cAdvanceMediaPlayer
             Catch ex As Exception
                 Beep()
             End Try
-            If Now.TimeOfDay.TotalSeconds - startSeconds > 10 Then
+            If (Now - startTime).TotalSeconds > 10 Then
                 MsgBox("משך השיר לא זוהה")
                 Exit Do
             End If
@@ -267,7 +268,7 @@ Public Class cAdvanceMediaPlayer
         If Filename = "" Then Return
         Dim fi As New IO.FileInfo(Filename)
         If Not fi.Exists Then Return
-        If currentState = PlayState.Running Then
+        If graphBuilder IsNot Nothing Then
             CloseClip()
         End If
 
@@ -283,7 +284,6 @@ Public Class cAdvanceMediaPlayer
         ' uh, should we even be here?
         If fName = "" Then Return
 
-        SetVolume(Volume)
         Try
             ' Get DirectShow interfaces
             graphBuilder = DirectCast(New FilterGraph(), IFilterGraph2)
@@ -324,6 +324,8 @@ Public Class cAdvanceMediaPlayer
             ' Add our graph to the running object table, which will allow
             ' the GraphEdit application to "spy" on our graph
             rot = New DsROTEntry(graphBuilder)
+
+            SetVolume(Volume)
 
         Catch ex As Exception
             MsgBox("Error " & ex.Message, 16, "Error")
