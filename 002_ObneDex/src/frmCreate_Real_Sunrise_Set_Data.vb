@@ -247,11 +247,11 @@ Public Class frmCreate_Real_Sunrise_Set_Data
                     End Select
 
                     ' A day's row is every line between this day label and the next line equal to
-                    ' the same label. The closing label must be present, and there must be exactly
-                    ' MaxMonthCount+1 lines between the two labels. Values is not reset, so a
-                    ' short row keeps cells from the previous row.
+                    ' the same label, or the end of the text. Lines beyond MaxMonthCount+1 are
+                    ' ignored. Values is not reset, so a short row keeps cells from the previous row.
                     Do
                         i = i + 1
+                        If i > Strs.Length - 1 Then Exit Do
                         RowTxt = Strs(i)
 
                         If RowTxt.Trim = MsgHebTxt Then
@@ -259,7 +259,7 @@ Public Class frmCreate_Real_Sunrise_Set_Data
                             Exit Do
                         Else
 
-                            Values(k) = RowTxt
+                            If k >= 0 AndAlso k <= MaxMonthCount Then Values(k) = RowTxt
                             Select Case chkRightToLeft.Checked = False
                                 Case True
                                     k = k - 1
@@ -273,7 +273,7 @@ Public Class frmCreate_Real_Sunrise_Set_Data
 
                     For n As Int16 = 0 To MaxMonthCount
 
-                        Dim MsgTTxt As String = Values(n).ToString
+                        Dim MsgTTxt As String = Values(n) & ""
 
                         DtSunRiseOrSetData.Rows(j - 1).Item(n) = MsgTTxt
 
@@ -705,6 +705,8 @@ Public Class frmCreate_Real_Sunrise_Set_Data
 
         Sunrise_set_File_Save_Or_Open(SunriseSetFilename, OpenMode.Output)
 
+        If TableChanged Then Exit Sub
+
         Me.Close()
 
 
@@ -726,9 +728,9 @@ Public Class frmCreate_Real_Sunrise_Set_Data
 
         With dg1
 
-            ' This labels the first 30 row headers with day numbers. It requires dg1 to have at
-            ' least 30 rows and runs on every cell-formatting event.
-            For i As Int16 = 0 To 29
+            ' This labels the first 30 row headers with day numbers, or as many rows as dg1 has,
+            ' and runs on every cell-formatting event.
+            For i As Int16 = 0 To Math.Min(29, .Rows.Count - 1)
 
                 .Rows(i).HeaderCell.ValueType = GetType(String)
 

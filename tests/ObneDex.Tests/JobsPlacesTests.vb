@@ -244,7 +244,13 @@ Public Class JobsPlacesTests
             f.frmSunMode = "Sunrise"
             f.Show()
             f.tscbSelectYear.Text = "5774"
-            Clipboard.SetText(SunriseTable(5774, 45))
+            ' A table cut off inside its first day fills the one row it has.
+            Dim Whole As String = SunriseTable(5774, 45)
+            Dim Label As String = vbCrLf & "1" & vbCrLf
+            Clipboard.SetText(Whole.Remove(Whole.IndexOf(Label, Whole.IndexOf(Label) + 1)))
+            f.tsbPaste.PerformClick()
+            Assert.Equal(1, f.dg1.Rows.Count)
+            Clipboard.SetText(Whole)
             f.tsbPaste.PerformClick()
             Assert.Equal("30 13", $"{f.dg1.Rows.Count} {f.dg1.Columns.Count}")
             f.tsbMakeAzimuthDiff.PerformClick()
