@@ -355,14 +355,13 @@ Public Class frmEditLocationRec
         End With
         'Sign the location in the array
         Dim TP As CSS.PlaceProperties = New CSS.PlaceProperties
-        ' These conversions from text are implicit and throw on non-numeric text. By then the row
-        ' above has already been written.
-        TP.nLongitude = TxtLongitude.Text
-        TP.nLatitude = TxtLatitude.Text
+        ' Val reads the numeric fields as GetTP does, so non-numeric text becomes 0 here.
+        TP.nLongitude = CSng(Val(TxtLongitude.Text))
+        TP.nLatitude = CSng(Val(TxtLatitude.Text))
         TP.HebName = txtHebrewName.Text
         TP.EngName = txtEnglishName.Text
-        TP.nTimeZone = txtTimeZone.Text
-        TP.iHeight = TxtPlaceHeight.Text
+        TP.nTimeZone = CSng(Val(txtTimeZone.Text))
+        TP.iHeight = Val(TxtPlaceHeight.Text)
         TP.Seconds_addition_to_Sunrise = TxtSecondAdditionSunrise.Text
         TP.Seconds_addition_to_Sunset = TxtSecondAdditionSunset.Text
         TP.ConsiderHeightOnSunset = ChkConsiderHeightOnSunset.Checked

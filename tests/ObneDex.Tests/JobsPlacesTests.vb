@@ -205,10 +205,12 @@ Public Class JobsPlacesTests
                            Type(Rec.CmbLatSec, "51")
                            UserCheck(Rec.RbnWest)
                            Type(Rec.TxtPlaceHeight, "38")
+                           Type(Rec.txtTimeZone, "one")
                            Rec.btnOK.PerformClick()
                        End Sub)
         L.tsbEdit.PerformClick()
-        ' Paris was 2°21'08" East; West makes it positive.
+        ' Paris was 2°21'08" East; West makes it positive. OK saves even with a time zone that is
+        ' no number.
         With dvLocations(ViewRow("Paris"))
             Assert.Equal("53.48083 2.352222 38", $"{ .Item("Latitude")} { .Item("Longitude")} { .Item("PlaceHeight")}")
         End With
