@@ -469,7 +469,7 @@ Partial Public Class frmMain
             ' A saved audio device index past the end of the list is reset to 0. For example,
             ' index 3 with two devices listed becomes 0.
             If My.Settings.AudioDeviceIndex > .cmbAudioDevices.Items.Count - 1 Then My.Settings.AudioDeviceIndex = 0
-            .cmbAudioDevices.SelectedIndex = My.Settings.AudioDeviceIndex
+            If .cmbAudioDevices.Items.Count > 0 Then .cmbAudioDevices.SelectedIndex = My.Settings.AudioDeviceIndex
 
         End With
         With ucMonthlyCal1
