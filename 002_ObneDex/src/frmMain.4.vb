@@ -374,6 +374,9 @@ Partial Public Class frmMain
         ' (5,31).
         c1.CopyFromScreen(Me.Location + pnlCalendar.Location + New Point(5, 31), New Point(0, 0), s)
         Windows.Forms.Clipboard.SetImage(bmp)
+        ' Mono's clipboard reads bmp only when asked, so only the two Graphics are disposed.
+        c1.Dispose()
+        g.Dispose()
 
     End Sub
 
@@ -429,7 +432,7 @@ Partial Public Class frmMain
                 End If
             Case 0
         End Select
-        ConCivilDate = c
+        If ucAlarms1.conState = 1 OrElse ucAlarms1.conState = 2 Then ConCivilDate = c
 
         ' In the free stage a reminder can appear. Assigning Rnd()*7 to an Integer rounds it, so
         ' d1 and d2 fall in 0..7. DayOfWeek is only 0..6, so a draw of 7 never matches.
