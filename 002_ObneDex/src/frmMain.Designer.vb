@@ -540,7 +540,7 @@ Partial Class frmMain
         Me.tsmMoladot.Text = "Moladot"
         'tsmSomeDays
         Me.tsmSomeDays.Name = "tsmSomeDays"
-        Me.tsmSomeDays.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.tsmSomeDays.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
         Me.tsmSomeDays.Size = New System.Drawing.Size(221, 22)
         Me.tsmSomeDays.Text = "Some Days"
         'tsmDailyOneCol
@@ -622,17 +622,17 @@ Partial Class frmMain
         Me.tsmTime.Text = "Time"
         'tsmTimeZone_0
         Me.tsmTimeZone_0.Name = "tsmTimeZone_0"
-        Me.tsmTimeZone_0.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.W), System.Windows.Forms.Keys)
+        Me.tsmTimeZone_0.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.W), System.Windows.Forms.Keys)
         Me.tsmTimeZone_0.Size = New System.Drawing.Size(214, 22)
         Me.tsmTimeZone_0.Text = "שעון חורף"
         'tsmTimeZone_1
         Me.tsmTimeZone_1.Name = "tsmTimeZone_1"
-        Me.tsmTimeZone_1.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.tsmTimeZone_1.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
         Me.tsmTimeZone_1.Size = New System.Drawing.Size(214, 22)
         Me.tsmTimeZone_1.Text = "שעון קיץ"
         'tsmTimeZone_2
         Me.tsmTimeZone_2.Name = "tsmTimeZone_2"
-        Me.tsmTimeZone_2.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
+        Me.tsmTimeZone_2.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
         Me.tsmTimeZone_2.Size = New System.Drawing.Size(214, 22)
         Me.tsmTimeZone_2.Text = "שעון אוטומטי"
         'tsmLongYearList
