@@ -92,6 +92,9 @@ Partial Public Class frmOptions
                             dt.TableName = tn
 
                             ExportDatatableToExcelNew(sfN.FileName, dt)
+                        Case Else
+                            MsgBox("סוג הקובץ אינו נתמך")
+                            Exit Sub
 
                     End Select
 
