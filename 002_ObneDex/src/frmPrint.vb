@@ -154,7 +154,7 @@ Public Class frmPrint
         For i = 0 To ColLen - 1
             ColWidth(i) = Gr.MeasureString(DT.Columns(i).ColumnName, FM).Width
             For j = 0 To DT.Rows.Count - 1
-                x = Gr.MeasureString(CStr(DT.Rows(j).Item(i)), FT).Width
+                x = Gr.MeasureString(DT.Rows(j).Item(i).ToString, FT).Width
 
                 If x > ColWidth(i) Then
                     ColWidth(i) = x
@@ -259,7 +259,9 @@ Public Class frmPrint
         Gr.DrawString(Title.Replace("&&", "&"), FT, Brushes.Black, tx, ty, fmt)
 
         ty = RowSize(RowSize.Length - 1) + dy
-        Gr.DrawString("נדפס ע״י תוכנת חזון שמים" & vbCrLf & "www.vendor.example", New Font(FT.Name, FT.Size * 0.7), Brushes.Black, tx, ty, fmt)
+        Using FF As New Font(FT.Name, FT.Size * 0.7)
+            Gr.DrawString("נדפס ע״י תוכנת חזון שמים" & vbCrLf & "www.vendor.example", FF, Brushes.Black, tx, ty, fmt)
+        End Using
 
 
         For j = 0 To ColLen - 1
@@ -284,6 +286,11 @@ Public Class frmPrint
                 Gr.DrawString(ss, FT, Brushes.Black, ColSize(j) + dx, RowSize(i + 1) + dy, fmt)
             Next
         Next
+
+        fmt.Dispose()
+        pen.Dispose()
+        FM.Dispose()
+        FT.Dispose()
 
     End Sub
 
