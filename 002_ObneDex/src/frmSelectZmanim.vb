@@ -28,6 +28,7 @@ Public Class frmSelectZmanim
         chkListZmanim.DataSource = frmMain.DtZmanim
         chkListZmanim.DisplayMember = "ZmanName"
         'add handler to this dataset (frmMain.DtZmanim which has changed (if done)
+        RemoveHandler frmMain.DtZmanim.RowChanged, AddressOf OnRowChanged
         AddHandler frmMain.DtZmanim.RowChanged, AddressOf OnRowChanged
 
         If InterfaceLanguage = 1 Then
