@@ -38,13 +38,16 @@ Module ModLocalization
                             Catch o_O As Exception
                             End Try
                         End If
-                        If RecordsSplit(0).Substring(0, 3) = "grp" Or RecordsSplit(0).Substring(0, 3) = "pnl" Then
-                            MyForm.Controls(RecordsSplit(0)).Controls(RecordsSplit(1)).Text = ObjectText
-                        End If
-                        If RecordsSplit(0).Substring(0, 3) = "tst" Then
-                            Dim MyToolStrip As ToolStrip = MyForm.Controls(RecordsSplit(0))
-                            MyToolStrip.Items(RecordsSplit(1)).Text = ObjectText
-                        End If
+                        Try
+                            If RecordsSplit(0).Substring(0, 3) = "grp" Or RecordsSplit(0).Substring(0, 3) = "pnl" Then
+                                MyForm.Controls(RecordsSplit(0)).Controls(RecordsSplit(1)).Text = ObjectText
+                            End If
+                            If RecordsSplit(0).Substring(0, 3) = "tst" Then
+                                Dim MyToolStrip As ToolStrip = MyForm.Controls(RecordsSplit(0))
+                                MyToolStrip.Items(RecordsSplit(1)).Text = ObjectText
+                            End If
+                        Catch o_O As Exception
+                        End Try
                     Case 2
                         If RecordsSplit(0) = "MenuStrip1" Then
                             Try
@@ -79,7 +82,7 @@ Module ModLocalization
             Print(5, c.Name + Chr(9) + c.Text + vbNewLine)
             If c.name = "MenuStrip1" Then
                 Dim MyMenuStrip As MenuStrip = c
-                For Each t As ToolStripMenuItem In MyMenuStrip.Items
+                For Each t As Object In MyMenuStrip.Items
                     Print(5, t.Name & Chr(9) & t.Text & vbNewLine)
                     Try
                         For Each ti In t.DropDownItems
