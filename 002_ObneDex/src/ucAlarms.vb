@@ -79,6 +79,8 @@ Public Class ucAlarms
                     rbnEdit.Checked = True
                 Case 1
                     rbnSimulate.Checked = True
+                Case 2
+                    rbnRealTime.Checked = True
             End Select
         End Set
     End Property
