@@ -193,7 +193,10 @@ Public Class ucBtn
         ' Point then rounds to whole pixels.
         myheight = (myheight - txtpoint.Height) / 2 - 1
 
-        e.Graphics.DrawString(Me.Text, Me.Font, New SolidBrush(Me.ForeColor), New Point(mypointf, myheight), mystringformat)
+        Using mybrush As New SolidBrush(Me.ForeColor)
+            e.Graphics.DrawString(Me.Text, Me.Font, mybrush, New Point(mypointf, myheight), mystringformat)
+        End Using
+        mystringformat.Dispose()
     End Sub
 
 
