@@ -21,6 +21,7 @@ Public Class ucMonthlyCal_A
     Private myShabat_Chag_BackColor As Color
     Private myShabat_Chag_ForeColor As Color
     Private myFont As Font = New Font("Tahoma", 12)
+    Private myMonthNameFont As Font
     Private myCalendarType As String = "Hebrew"
     Private myRightToLeft As String = "RightToLeft"
     Private myChool As Boolean = False ' default
@@ -150,7 +151,7 @@ Public Class ucMonthlyCal_A
         Else
             ' Only the last two digits of the second year are kept, so December 2023 to January
             ' 2024 reads " Dec - Jan 2023 - 24".
-            LyearStr3 = " - " & LyearStr3.Replace(LyearStr3.Substring(0, 2), "")
+            LyearStr3 = " - " & Strings.Right(LyearStr3, 2)
         End If
 
         If lblCivilMonth.Text <> LyearStr1 Then lblCivilMonth.Text += " - " & LyearStr1
@@ -242,13 +243,18 @@ Public Class ucMonthlyCal_A
         If fontSize < 3 Then fontSize = 3
 
         Dim newFont As Font = New Font(fontName, fontSize, FontStyle.Regular)
-        If newFont.Size > 20 Then newFont = New Font(myFont.Name, 20)
+        If newFont.Size > 20 Then
+            newFont.Dispose()
+            newFont = New Font(myFont.Name, 20)
+        End If
         lblCivilMonth.Font = newFont
         lblHebMonth.Font = newFont
 
         For i As Int16 = 0 To 6
             Me.Controls("lbl" & (i + 1).ToString).Font = newFont
         Next
+        If myMonthNameFont IsNot Nothing Then myMonthNameFont.Dispose()
+        myMonthNameFont = newFont
 
 
     End Sub
@@ -628,10 +634,10 @@ Public Class ucMonthlyCal_A
                 .Left = CInt(lflSpace + lblLeft)
             End With
         Next
-        ' In right-to-left order lbl7 is the leftmost heading and lbl1 the rightmost, so the
-        ' header spans the whole week.
-        pnlMonth.Left = lbl7.Left
-        pnlMonth.Width = lbl1.Right - lbl7.Left
+        ' In right-to-left order lbl7 is the leftmost heading and lbl1 the rightmost. The header
+        ' runs from the leftmost to the rightmost of the two, so it spans the whole week.
+        pnlMonth.Left = Math.Min(lbl1.Left, lbl7.Left)
+        pnlMonth.Width = Math.Max(lbl1.Right, lbl7.Right) - pnlMonth.Left
 
         For i As Int16 = 0 To 6
             With Me.Controls("lbl" & (i + 1).ToString)
@@ -833,6 +839,8 @@ Public Class ucMonthlyCal_A
         If sender.Focused Then
             Dim SelCivilDate As CSS.Civil_Date = MyCivilDate
             SelCivilDate.Month = cmbLmonth.SelectedIndex + 1
+            Dim MaxDay As Short = ModCivilDate.MonthDays(SelCivilDate.Year, SelCivilDate.Month)
+            If SelCivilDate.Day > MaxDay Then SelCivilDate.Day = MaxDay
             RaiseEvent CivilDate_Changed(SelCivilDate, Me.Name)
         End If
 
