@@ -247,6 +247,7 @@ Partial Public Class ucOneDay
             Dim Gr As Graphics = Graphics.FromImage(bt)
 
             PaintMe(Gr, sHebDay, sDescription, bIsChagOrShabat)
+            Gr.Dispose()
 
 
             Return bt
@@ -504,7 +505,10 @@ Partial Public Class ucOneDay
         End If
 
         Dim oneLen As Single
-        Dim Size As SizeF = grObj.MeasureString(Txt, New Font(FontName, MaxFontSize, FontStl))
+        Dim Size As SizeF
+        Using fMax As New Font(FontName, MaxFontSize, FontStl)
+            Size = grObj.MeasureString(Txt, fMax)
+        End Using
         ' The size is scaled by rectangle height (60 per full size) and by width (120 per 1.4
         ' times full size), and the smaller result wins before clamping. Example: max 30 in a 120
         ' x 40 rectangle gives 20 by height and 42 by width, so 20 is used.
@@ -550,8 +554,12 @@ Partial Public Class ucOneDay
         ' All callers pass a minimum of 3, so text that ends up at 6 points or less is skipped
         ' unless the control is in large-letter mode.
         If f1.Size > 6 Or myIsMaxLetterSize Then
-            grObj.DrawString(Txt, f1, (New SolidBrush(SelForeColor)), vLeft, vTop, stf)
+            Using br As New SolidBrush(SelForeColor)
+                grObj.DrawString(Txt, f1, br, vLeft, vTop, stf)
+            End Using
         End If
+        f1.Dispose()
+        stf.Dispose()
     End Sub
 
     Private Function CheckMinMax(ByVal NewFontSize As Single, ByVal MinFontSize As Single, ByVal MaxFontSize As Single) As Single
@@ -650,6 +658,7 @@ Partial Public Class ucOneDay
 
             x = R6.X
             Gr.DrawLine(MyPen, x, 0, x, Hi)
+            MyPen.Dispose()
         End If
 
         ' Cells outside the month get only the background and no text.
