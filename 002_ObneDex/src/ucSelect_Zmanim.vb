@@ -57,6 +57,7 @@ Public Class ucSelect_Zmanim
 
         Me.chkListZmanim.DataSource = frmMain.DtZmanim
         Me.chkListZmanim.DisplayMember = "ZmanName"
+        RemoveHandler frmMain.DtZmanim.RowChanged, AddressOf OnRowChanged
         AddHandler frmMain.DtZmanim.RowChanged, AddressOf OnRowChanged
 
         'solve bug in CheckListBox that change alignment to first item
