@@ -62,8 +62,8 @@ Public Class ucYearlyCal
 
 
         ' Two extra cell widths are kept for the month caption. Example: a 1121-pixel panel gives
-        ' 1121 / 39 = 28.7, stored as 29.
-        recWidth = (ppWidth / (ColsCount + 2))
+        ' 1121 / 39 = 28.7, stored as 28.
+        recWidth = CInt(Math.Floor(ppWidth / (ColsCount + 2)))
 
         Dim wdRowsCount As Int16 = 13
 
@@ -184,7 +184,7 @@ Public Class ucYearlyCal
 
     Private Sub PaintPctMonths(ByVal sender As Object, ByVal e As PaintEventArgs)
 
-        Dim sf As StringFormat = New StringFormat
+        Using sf As StringFormat = New StringFormat
         sf.Alignment = StringAlignment.Center
         sf.FormatFlags = StringFormatFlags.DirectionRightToLeft
 
@@ -226,8 +226,11 @@ Public Class ucYearlyCal
                     top = sender.Height * 0.4
                     fntstl = FontStyle.Regular
             End Select
-            e.Graphics.DrawString(txt(ctr), New Font("Tahoma", 12 - ctr * 4, fntstl), New SolidBrush(sel_Fore_Color), sender.Width / 2, top, sf)
+            Using fnt As New Font("Tahoma", 12 - ctr * 4, fntstl), brs As New SolidBrush(sel_Fore_Color)
+                e.Graphics.DrawString(txt(ctr), fnt, brs, sender.Width / 2, top, sf)
+            End Using
         Next
+        End Using
 
         Exit Sub
 
@@ -866,7 +869,9 @@ Public Class ucYearlyCal
             Dim WeekDayIndex As Int16 = ctr Mod 7
 
             ' Text is bottom-aligned in the strip, 2 px low.
-            e.Graphics.DrawString(" " & arrWeekdays(WeekDayIndex), fnt, New SolidBrush(Color.White), New PointF(txtX + cellWidth / 2, 2 + pctWeekDays.Height - txtSize.Height), sf)
+            Using brs As New SolidBrush(Color.White)
+                e.Graphics.DrawString(" " & arrWeekdays(WeekDayIndex), fnt, brs, New PointF(txtX + cellWidth / 2, 2 + pctWeekDays.Height - txtSize.Height), sf)
+            End Using
 
             Dim cellStrokeColor As Color
             cellStrokeColor = Color.FromArgb(100, 126, 154)
@@ -875,8 +880,12 @@ Public Class ucYearlyCal
             If conRightToLeft = "RightToLeft" Then
                 txtX = txtX + cellWidth
             End If
-            e.Graphics.DrawLine(New Pen(cellStrokeColor), New Point(txtX, 0), New Point(txtX, pctWeekDays.Height))
+            Using pn As New Pen(cellStrokeColor)
+                e.Graphics.DrawLine(pn, New Point(txtX, 0), New Point(txtX, pctWeekDays.Height))
+            End Using
         Next
+        fnt.Dispose()
+        sf.Dispose()
         Exit Sub
     End Sub
 
