@@ -810,15 +810,21 @@ jump:
         tmpFormat.Alignment = StringAlignment.Center
         Dim LineColor As Color
         Dim XLeft As Single
+        Dim WhiteBrush As New SolidBrush(Color.White)
         For i As Short = 0 To 6
             ' Captions and separator lines take their X from the first-row cells, so they follow
             ' the current column order. Each caption is centred in its column and sits one
             ' letter-height above the bottom.
             XLeft = DaysArr(i, 0).Location.X
-            e.Graphics.DrawString(" " & arrWeekdays(i), tmpFont, New SolidBrush(Color.White), New PointF(XLeft + DayWidth / 2, pctWeekDays.Height - LetterSize.Height), tmpFormat)
+            e.Graphics.DrawString(" " & arrWeekdays(i), tmpFont, WhiteBrush, New PointF(XLeft + DayWidth / 2, pctWeekDays.Height - LetterSize.Height), tmpFormat)
             LineColor = Color.FromArgb(100, 126, 154)
-            e.Graphics.DrawLine(New Pen(LineColor), New Point(CInt(XLeft), 0), New Point(CInt(XLeft), pctWeekDays.Height))
+            Using LinePen As New Pen(LineColor)
+                e.Graphics.DrawLine(LinePen, New Point(CInt(XLeft), 0), New Point(CInt(XLeft), pctWeekDays.Height))
+            End Using
         Next
+        WhiteBrush.Dispose()
+        tmpFont.Dispose()
+        tmpFormat.Dispose()
     End Sub
 
     Private Sub btnToday_Click(sender As Object, e As EventArgs) Handles btnToday.Click

@@ -148,23 +148,29 @@ Public Class ucWeeklyCal
             Dim myW As Single = 0.0F
             Dim myH As Single = 0.0F
             Dim ColorBoundLine As Color = Color.FromArgb(100, 126, 154)
+            Dim WhiteBrush As New SolidBrush(Color.White)
+            Dim BoundPen As New Pen(ColorBoundLine)
             ' Columns are fractions of the width. Civil runs from 0 to 7 percent, Hebrew from 7 to
             ' 14 percent, and the day name from 90 percent to the edge. Each caption is centred on
             ' its column and drawn at the bottom.
             myW = 0.07 * .Width
-            e.Graphics.DrawString("לועזי", xfont, New SolidBrush(Color.White), CounterW + myW / 2, .Height - xSize.Height, sf)
-            e.Graphics.DrawLine(New Pen(ColorBoundLine), New Point(CounterW + myW, 0), New Point(CounterW + myW, .Height))
+            e.Graphics.DrawString("לועזי", xfont, WhiteBrush, CounterW + myW / 2, .Height - xSize.Height, sf)
+            e.Graphics.DrawLine(BoundPen, New Point(CounterW + myW, 0), New Point(CounterW + myW, .Height))
             myW = 0.07 * .Width
             CounterW = 0.07 * .Width
-            e.Graphics.DrawString("עברי", xfont, New SolidBrush(Color.White), CounterW + myW / 2, .Height - xSize.Height, sf)
-            e.Graphics.DrawLine(New Pen(ColorBoundLine), New Point(CounterW + myW, 0), New Point(CounterW + myW, .Height))
+            e.Graphics.DrawString("עברי", xfont, WhiteBrush, CounterW + myW / 2, .Height - xSize.Height, sf)
+            e.Graphics.DrawLine(BoundPen, New Point(CounterW + myW, 0), New Point(CounterW + myW, .Height))
             myW = 0.14 * .Width
             CounterW = 0.14 * .Width
-            e.Graphics.DrawString("זמנים", xfont, New SolidBrush(Color.White), CounterW + myW / 2, .Height - xSize.Height, sf)
+            e.Graphics.DrawString("זמנים", xfont, WhiteBrush, CounterW + myW / 2, .Height - xSize.Height, sf)
             CounterW = 0.9 * .Width
-            e.Graphics.DrawLine(New Pen(ColorBoundLine), New Point(CounterW, 0), New Point(CounterW, .Height))
+            e.Graphics.DrawLine(BoundPen, New Point(CounterW, 0), New Point(CounterW, .Height))
             myW = 0.1 * .Width
-            e.Graphics.DrawString("יום", xfont, New SolidBrush(Color.White), CounterW + myW / 2, .Height - xSize.Height, sf)
+            e.Graphics.DrawString("יום", xfont, WhiteBrush, CounterW + myW / 2, .Height - xSize.Height, sf)
+            WhiteBrush.Dispose()
+            BoundPen.Dispose()
+            xfont.Dispose()
+            sf.Dispose()
         End With
 
     End Sub
