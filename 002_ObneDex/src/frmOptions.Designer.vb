@@ -165,6 +165,7 @@ Partial Class frmOptions
     Friend WithEvents rb_vo_Daily_Hamodia_French As RadioButton
     Friend WithEvents rb_vo_Hamodia_Weekly_Calendar As System.Windows.Forms.RadioButton
     Friend WithEvents chk_Return_Midnight_If_No_Setting As System.Windows.Forms.CheckBox
+    Friend WithEvents lblObnoLia As System.Windows.Forms.Label
 
     Private ucRbnExport As ucBtn
     Private ucRbnMethodZmanim As ucBtn
