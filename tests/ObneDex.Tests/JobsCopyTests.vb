@@ -65,7 +65,7 @@ Public Class JobsCopyTests
     End Function
 
     <Fact>
-    Public Sub J09_CopyButtonPutsTheCalendarPictureOnTheClipboard()
+    Public Sub CopyButtonPutsTheCalendarPictureOnTheClipboard()
         Started(2)
         Clipboard.SetText("-")
         Main.ucMonthlyCal1.btnCopy.PerformClick()
@@ -74,7 +74,7 @@ Public Class JobsCopyTests
     End Sub
 
     <Fact>
-    Public Sub J10_CopyGivesTheTableTextAndScramblesOutsideTheDailyViewAtTheFreeStage()
+    Public Sub CopyGivesTheTableTextAndScramblesOutsideTheDailyViewAtTheFreeStage()
         Settings.Default.CopyMainTitle = True
         Settings.Default.CopyColumnsNames = True
         Started(0)
@@ -97,7 +97,7 @@ Public Class JobsCopyTests
     End Sub
 
     <Fact>
-    Public Sub J11_TransposedCopyIsHiddenAtTheFreeStageAndCopiesColumnAfterColumn()
+    Public Sub TransposedCopyIsHiddenAtTheFreeStageAndCopiesColumnAfterColumn()
         Started(0)
         Dim Tb = Main.ucDailyCal1.ucTables1
         Tb.ConLicense_Stage = 0
@@ -114,7 +114,7 @@ Public Class JobsCopyTests
     End Sub
 
     <Fact>
-    Public Sub J12_FontButtonsChangeTheTableFontAndItsRowsFollow()
+    Public Sub FontButtonsChangeTheTableFontAndItsRowsFollow()
         Started(0)
         Dim Dg = Main.ucDailyCal1.ucTables1.dgTable
         Dim Size0 = Dg.DefaultCellStyle.Font.Size
@@ -130,7 +130,7 @@ Public Class JobsCopyTests
     End Sub
 
     <Fact>
-    Public Sub J13_PrintPreviewShowsTheTableAndPrintGoesToThePrinterOrSaysThereIsNone()
+    Public Sub PrintPreviewShowsTheTableAndPrintGoesToThePrinterOrSaysThereIsNone()
         Started(0)
         Dim Tb = Main.ucDailyCal1.ucTables1
         Settings.Default.PrintingFontSize = 10
@@ -192,7 +192,7 @@ Public Class JobsCopyTests
     End Function
 
     <Fact>
-    Public Sub J14_ExportOfTheShownTableIsLockedAndWritesTxtXlsXlsx()
+    Public Sub ExportOfTheShownTableIsLockedAndWritesTxtXlsXlsx()
         Started(0)
         Settings.Default.zalvaria = False
         Using O = Options()
@@ -210,7 +210,7 @@ Public Class JobsCopyTests
     End Sub
 
     <Fact>
-    Public Sub J15_DateRangeExportWritesEachDayAndRefusesAnEndBeforeTheStart()
+    Public Sub DateRangeExportWritesEachDayAndRefusesAnEndBeforeTheStart()
         Started(0)
         Settings.Default.zalvaria = True
         Try
@@ -232,7 +232,7 @@ Public Class JobsCopyTests
     End Sub
 
     <Fact>
-    Public Sub J25_DailyRefractionEditsOneDayAndSavesTheTable()
+    Public Sub DailyRefractionEditsOneDayAndSavesTheTable()
         Dim Path0 = MainPath
         MainPath = IO.Path.GetTempPath & "copy-ref" & IO.Path.DirectorySeparatorChar
         IO.Directory.CreateDirectory(MainPath & "GeneralData")

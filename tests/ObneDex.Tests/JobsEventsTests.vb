@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports Zmanim_Info_2013.modDllPublics
 
-' Jobs J41-J46: the events view of the started main window, its alarm states and its file.
+' The events view of the started main window, its alarm states and its file.
 Public Class JobsEventsTests
     Implements IDisposable
 
@@ -85,7 +85,7 @@ Public Class JobsEventsTests
     End Function
 
     <Fact>
-    Public Sub J41_SimulationFindsTheEventAndRealTimeStopsAt2020()
+    Public Sub SimulationFindsTheEventAndRealTimeStopsAt2020()
         Opened("J41")
         Add("Bell", 0)
         Wav("t.wav", 1)
@@ -110,7 +110,7 @@ Public Class JobsEventsTests
     End Sub
 
     <Fact>
-    Public Sub J42_EventsAreAddedEditedAndDeleted()
+    Public Sub EventsAreAddedEditedAndDeleted()
         Opened("J42")
         Add("Wake", 0)
         Add("Yahrzeit", 2)
@@ -131,7 +131,7 @@ Public Class JobsEventsTests
     End Sub
 
     <Fact>
-    Public Sub J43_AudioFilesPlayAndAPictureShows()
+    Public Sub AudioFilesPlayAndAPictureShows()
         Opened("J43")
         Add("Bell", 0)
         Wav("a.wav", 2.5) : Wav("b.wav", 1)
@@ -160,7 +160,7 @@ Public Class JobsEventsTests
     End Sub
 
     <Fact>
-    Public Sub J44_TheHiddenFileButtonsCodeSavesAndMakesANewFile()
+    Public Sub TheHiddenFileButtonsCodeSavesAndMakesANewFile()
         Opened("J44")
         Assert.False(Ev.tsbNew.Visible Or Ev.tsbOpen.Visible Or Ev.tsbSave.Visible Or Ev.tsbSaveAs.Visible Or Ev.tsbOK.Visible)
         Add("Bell", 0)
@@ -183,7 +183,7 @@ Public Class JobsEventsTests
     End Sub
 
     <Fact>
-    Public Sub J45_CtrlQReachesTheHiddenMenuAndANewStartShowsTheSavedEvents()
+    Public Sub CtrlQReachesTheHiddenMenuAndANewStartShowsTheSavedEvents()
         Opened("J45")
         ' Mono gives the hidden menu's shortcut keys to no item; the window passes them on (Ctrl+L
         ' has an empty item, Ctrl+Q itself would end the test run).
@@ -208,7 +208,7 @@ Public Class JobsEventsTests
     End Sub
 
     <Fact>
-    Public Sub J46_TheHiddenSpecialButtonsCallShowsTheDaysZmanim()
+    Public Sub TheHiddenSpecialButtonsCallShowsTheDaysZmanim()
         Opened("J46")
         Assert.False(Main.btnSpecial.Visible)
         Assert.Single(Answered(Sub() Press(Main, "btnSpecial_Click")))

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Zmanim_Info_2013.ModCalculateZmanim
 Imports Zmanim_Info_2013.basicFunctions
 
-' J16-J24: the zmanim method's editor and its dialogs, driven as the program drives them.
+' The zmanim method's editor and its dialogs, driven as the program drives them.
 Public Class JobsMethodTests
     Implements IDisposable
 
@@ -68,7 +68,7 @@ Public Class JobsMethodTests
     End Function
 
     <Fact>
-    Public Sub J16_EditorAddsMovesCopiesAndDeletesRows()
+    Public Sub EditorAddsMovesCopiesAndDeletesRows()
         Dim f = Editor()
         Assert.False(f.tsbSave.Enabled)
         Dim Count As Integer = Names.Length
@@ -103,7 +103,7 @@ Public Class JobsMethodTests
     End Sub
 
     <Fact>
-    Public Sub J17_NewSaveAndOpenKeepARowSelected()
+    Public Sub NewSaveAndOpenKeepARowSelected()
         Dim f = Editor()
         f.tsbNew.PerformClick()
         Assert.Equal("New Zmanim Table.UniZman", ObneDex.My.Settings.ZmanimFileName)
@@ -124,7 +124,7 @@ Public Class JobsMethodTests
     End Sub
 
     <Fact>
-    Public Sub J18_BaseTimeTypeNumberAndRefractionAltitude()
+    Public Sub BaseTimeTypeNumberAndRefractionAltitude()
         SelBaseTime = Convert_String_To_BaseTime("Sunrise//-0.833/False")
         With Forms.FrmEditBaseZman
             .Show()
@@ -144,7 +144,7 @@ Public Class JobsMethodTests
     End Sub
 
     <Fact>
-    Public Sub J19_ViewOptionClickWritesClassAndProperty()
+    Public Sub ViewOptionClickWritesClassAndProperty()
         Dim f = Editor()
         With Forms.FrmViewOption
             .Show()
@@ -160,7 +160,7 @@ Public Class JobsMethodTests
     End Sub
 
     <Fact>
-    Public Sub J20_DetailsFormsGiveTheirStrings()
+    Public Sub DetailsFormsGiveTheirStrings()
         With Forms.FrmEditDayNameProperties
             .conDayNameProperties = ""
             .Show()
@@ -179,7 +179,7 @@ Public Class JobsMethodTests
     End Sub
 
     <Fact>
-    Public Sub J21_ViewShowsTheWholeTable()
+    Public Sub ViewShowsTheWholeTable()
         Editor()
         Forms.FrmViewZmanimFile.Show()
         Assert.Equal(Names.Length, Forms.FrmViewZmanimFile.dgZmanim.Rows.Count)
@@ -189,7 +189,7 @@ Public Class JobsMethodTests
     End Sub
 
     <Fact>
-    Public Sub J22_J23_J24_OptionsChooseRestoreAndShowZmanim()
+    Public Sub OptionsChooseRestoreAndShowZmanim()
         LoadTable("Ashkenazi.UniZman")
         ' Options' Load stops early here (the disk-serial stub is not beside the tests), so the page
         ' gets its control as Load would give it.

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Zmanim_Info_2013.modDllPublics
 Imports Settings = ObneDex.My.MySettings
 
-' Jobs J31-J40: the Options window of the started main window, as btnSettings opens it.
+' The Options window of the started main window, as btnSettings opens it.
 Public Class JobsOptionsTests
     Implements IDisposable
 
@@ -54,7 +54,7 @@ Public Class JobsOptionsTests
     End Sub
 
     <Fact>
-    Public Sub J31_EverySideButtonShowsItsPageAndCloseHides()
+    Public Sub EverySideButtonShowsItsPageAndCloseHides()
         Dim f = Opened()
         Dim Pages As New HashSet(Of TabPage)
         For Each b As ucBtn In f.pnlRbnOptions.Controls.OfType(Of ucBtn)
@@ -67,7 +67,7 @@ Public Class JobsOptionsTests
     End Sub
 
     <Fact>
-    Public Sub J32_TableDirectionReachesTheViews()
+    Public Sub TableDirectionReachesTheViews()
         Dim f = Opened()
         UserSet(f.rbnLTR, True)
         Assert.Equal("LeftToRight", Main.ucMonthlyCal1.conRightToLeft)
@@ -77,7 +77,7 @@ Public Class JobsOptionsTests
     End Sub
 
     <Fact>
-    Public Sub J33_TheTabSetsThePeriodAndAUserChoiceTheView()
+    Public Sub TheTabSetsThePeriodAndAUserChoiceTheView()
         Dim f = Opened()
         f.All_Buttons_Click("ucrbnViewOptions")
         f.tcViewOptions.SelectedIndex = 2
@@ -92,7 +92,7 @@ Public Class JobsOptionsTests
     End Sub
 
     <Fact>
-    Public Sub J34_Label15OpensTheLanguagePanelForEnglishAndHebrew()
+    Public Sub Label15OpensTheLanguagePanelForEnglishAndHebrew()
         Dim f = Opened()
         f.All_Buttons_Click("ucrbnLanguage")
         ' The double-click target stays reachable while the panel is locked.
@@ -109,7 +109,7 @@ Public Class JobsOptionsTests
     End Sub
 
     <Fact>
-    Public Sub J35_MiscChecksKeepTheUsersChoice()
+    Public Sub MiscChecksKeepTheUsersChoice()
         Dim f = Opened()
         Dim Checks As CheckBox() = {f.chkMainTitle, f.chkCopyColumnsNames, f.ChkShowZmanimInCalendars, f.chkShowAstronomyData, f.chkShowPrivateEvents, f.chk_Return_Midnight_If_No_Setting}
         Dim Names = {"CopyMainTitle", "CopyColumnsNames", "ShowZmanimInCalendars", "ShowAstronomyData", "ShowPrivateEvents", "Return_Midnight_If_No_Setting"}
@@ -135,7 +135,7 @@ Public Class JobsOptionsTests
     End Sub
 
     <Fact>
-    Public Sub J36_ClockRadiosMoveTheShownTimes()
+    Public Sub ClockRadiosMoveTheShownTimes()
         Dim f = Opened()
         Main.ConCivilDate = CivilDate(2014, 7, 16, 12)
         Main.conPeriod = 0
@@ -155,7 +155,7 @@ Public Class JobsOptionsTests
     End Sub
 
     <Fact>
-    Public Sub J37_AWrongCodeStaysFreeAndTheFormCarriesTheUser()
+    Public Sub AWrongCodeStaysFreeAndTheFormCarriesTheUser()
         Dim f = Opened()
         f.All_Buttons_Click("ucrbnLicense")
         f.txtUserName.Text = "Moshe Tester" : f.txtEmail.Text = "moshe@example.org" : f.txtManagerCode.Text = "ABCDEFGHIJKLMNOPQRST"
@@ -169,7 +169,7 @@ Public Class JobsOptionsTests
     End Sub
 
     <Fact>
-    Public Sub J38_Label8ShowsTheOrderFormAndBackToFreeLocksAgain()
+    Public Sub Label8ShowsTheOrderFormAndBackToFreeLocksAgain()
         Dim f = Opened()
         f.All_Buttons_Click("ucrbnLicense")
         Assert.Equal({"frmOrder"}, Answered(Sub() Raise(f.Label8, "OnClick", EventArgs.Empty)))
@@ -185,7 +185,7 @@ Public Class JobsOptionsTests
     End Sub
 
     <Fact>
-    Public Sub J39_AWrongPasswordIsRefusedAndAdvancedExportStaysLocked()
+    Public Sub AWrongPasswordIsRefusedAndAdvancedExportStaysLocked()
         Dim f = Opened()
         Settings.Default.zalvaria = True
         f.tpLicenseUpdates_Selected(0)
@@ -196,7 +196,7 @@ Public Class JobsOptionsTests
     End Sub
 
     <Fact>
-    Public Sub J40_LinksHandTheirAddressToTheSystem()
+    Public Sub LinksHandTheirAddressToTheSystem()
         Dim f = Opened()
         f.All_Buttons_Click("ucrbnAbout")
         ' No browser or mail program here: Mono's shell start fails, and the handler has no catch.

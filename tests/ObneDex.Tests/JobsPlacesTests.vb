@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports ObneDex.ModPublics
 Imports Settings = ObneDex.My.MySettings
 
-' Jobs J26-J30: the day-description topics and the places, through the program's own forms.
+' The day-description topics and the places, through the program's own forms.
 Public Class JobsPlacesTests
 
     ' Each test begins on the started main window.
@@ -87,7 +87,7 @@ Public Class JobsPlacesTests
     End Function
 
     <Fact>
-    Public Sub J26_DayDescriptionTopicsReachTheViews()
+    Public Sub DayDescriptionTopicsReachTheViews()
         Using f As New FrmEditDayNameProperties
             f.conDayNameProperties = ""
             f.Show()
@@ -103,7 +103,7 @@ Public Class JobsPlacesTests
     End Sub
 
     <Fact>
-    Public Sub J27_RegionAndCityMoveEveryView()
+    Public Sub RegionAndCityMoveEveryView()
         LoadPlaces()
         Dim f As frmOptions = ObneDex.My.MyProject.Forms.frmOptions
         f.cmbLocations.DataSource = dvLocations
@@ -126,7 +126,7 @@ Public Class JobsPlacesTests
     End Sub
 
     <Fact>
-    Public Sub J28_PlacesTableFiltersAddsAndPicks()
+    Public Sub PlacesTableFiltersAddsAndPicks()
         Dim L As FrmLocationsList = OpenList("Europe")
         Assert.Equal(3, L.DG1.Rows.Count)
         ' Add opens the editor on the new row; the user names the place and presses OK.
@@ -174,7 +174,7 @@ Public Class JobsPlacesTests
     End Sub
 
     <Fact>
-    Public Sub J28_ZmanRowTakesAPlaceFromTheList()
+    Public Sub ZmanRowTakesAPlaceFromTheList()
         MainPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
         Main.DtZmanim = GetDtZmanim("Ashkenazi.UniZman")
         LoadPlaces()
@@ -195,7 +195,7 @@ Public Class JobsPlacesTests
     End Sub
 
     <Fact>
-    Public Sub J29_EditAPlaceInDegreesMinutesSeconds()
+    Public Sub EditAPlaceInDegreesMinutesSeconds()
         Dim L As FrmLocationsList = OpenList("Europe")
         L.SelRowIndex = ViewRow("Paris")
         WhenShown(Rec, Sub()
@@ -239,7 +239,7 @@ Public Class JobsPlacesTests
     End Function
 
     <Fact>
-    Public Sub J30_PastedSunriseTableGivesTheSecondsPerAzimuth()
+    Public Sub PastedSunriseTableGivesTheSecondsPerAzimuth()
         TempTp = PlaceDataByNumber(0)
         Dim Saved As String = IO.Path.Combine(IO.Path.GetTempPath(), "ObneDexPlaces.Sunrise")
         Using f As New frmCreate_Real_Sunrise_Set_Data

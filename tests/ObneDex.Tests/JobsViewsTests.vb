@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports Settings = ObneDex.My.MySettings
 
-' Jobs J01-J08: the main window's views, run through the program's own forms and handlers.
+' The main window's views, run through the program's own forms and handlers.
 Public Class JobsViewsTests
 
     ' A user's pick: the control has focus as it changes.
@@ -43,13 +43,13 @@ Public Class JobsViewsTests
     End Sub
 
     <Fact>
-    Public Sub J01_StartRestoresTheSavedView()
+    Public Sub StartRestoresTheSavedView()
         Started()
         Assert.Equal("True True True 4", Restored)
     End Sub
 
     <Fact>
-    Public Sub J02_DailyViewFromADoubleClickWithEachViewOption()
+    Public Sub DailyViewFromADoubleClickWithEachViewOption()
         Started()
         Main.ConCivilDate = CivilDate(2013, 12, 3, 10)
         Main.DoubleClick_sub(CivilDate(2013, 12, 5, 10))
@@ -59,7 +59,7 @@ Public Class JobsViewsTests
     End Sub
 
     <Fact>
-    Public Sub J03_WeeklyViewWithEachViewOption()
+    Public Sub WeeklyViewWithEachViewOption()
         Started()
         Main.ConCivilDate = CivilDate(2013, 12, 31, 10)
         EachViewOption(1, Main.ucWeeklyCal1.ucTables1)
@@ -72,7 +72,7 @@ Public Class JobsViewsTests
     End Sub
 
     <Fact>
-    Public Sub J04_MonthlyViewWithEachViewOptionInBothCalendars()
+    Public Sub MonthlyViewWithEachViewOptionInBothCalendars()
         Started()
         Main.ConCivilDate = CivilDate(2013, 3, 1, 10)
         For Each T In {"Hebrew", "Civil"}
@@ -82,7 +82,7 @@ Public Class JobsViewsTests
     End Sub
 
     <Fact>
-    Public Sub J05_YearlyViewWithEachViewOptionInBothCalendars()
+    Public Sub YearlyViewWithEachViewOptionInBothCalendars()
         Started()
         ' 5773 is a common year: the 13th month row stays empty in both calendars.
         Main.ConCivilDate = CivilDate(2013, 3, 1, 10)
@@ -106,7 +106,7 @@ Public Class JobsViewsTests
     End Sub
 
     <Fact>
-    Public Sub J06_HebrewOrCivilRedrawsTheMonth()
+    Public Sub HebrewOrCivilRedrawsTheMonth()
         Started()
         Main.ConCivilDate = CivilDate(2013, 3, 1, 10)
         Main.conPeriod = 2
@@ -120,7 +120,7 @@ Public Class JobsViewsTests
     End Sub
 
     <Fact>
-    Public Sub J07_ArrowsKeysAndDayCellsMoveTheDate()
+    Public Sub ArrowsKeysAndDayCellsMoveTheDate()
         Started()
         Main.ConCivilDate = CivilDate(2013, 3, 13, 10)
         Main.conCalendarType = "Civil"
@@ -150,7 +150,7 @@ Public Class JobsViewsTests
     End Sub
 
     <Fact>
-    Public Sub J08_TimeOfDayRefreshesTheAstronomyTable()
+    Public Sub TimeOfDayRefreshesTheAstronomyTable()
         Started()
         Main.ConCivilDate = CivilDate(2013, 6, 2, 10)
         Main.conPeriod = 0
