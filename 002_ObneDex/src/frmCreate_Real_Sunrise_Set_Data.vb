@@ -162,16 +162,16 @@ Public Class frmCreate_Real_Sunrise_Set_Data
 
         If My.Computer.Clipboard.ContainsText = True Then
 
-            Dim Oeste As String = My.Computer.Clipboard.GetText
+            Dim PastedText As String = My.Computer.Clipboard.GetText
             ' לפני שאנו מצפצפים את הטקסט מן הלוח
             ' נבדוק האם טקסט בלוח
             ' מותאם לשפת הממשק
 
-            If Oeste.Contains("אלול") And Oeste.Contains("שבט") _
-            And Oeste.Contains("טבת") And Oeste.Contains("ניסן") Then Lang = 1
+            If PastedText.Contains("אלול") And PastedText.Contains("שבט") _
+            And PastedText.Contains("טבת") And PastedText.Contains("ניסן") Then Lang = 1
 
-            If Oeste.Contains("Adar") And Oeste.Contains("Nisan") _
-            And Oeste.Contains("Kislev") And Oeste.Contains("Elul") Then Lang = 0
+            If PastedText.Contains("Adar") And PastedText.Contains("Nisan") _
+            And PastedText.Contains("Kislev") And PastedText.Contains("Elul") Then Lang = 0
 
             If Lang > 1 Then
 
@@ -211,7 +211,7 @@ Public Class frmCreate_Real_Sunrise_Set_Data
 
             ' Only CRLF line breaks split the text. Text with bare LF stays one line and no day
             ' label will match.
-            Strs = Split(Oeste, vbNewLine)
+            Strs = Split(PastedText, vbNewLine)
 
             Dim j As Int16 = 1
             MsgHebTxt = DayOfMonthString(Lang, j)
