@@ -115,8 +115,7 @@ Public Class FrmViewOption
     ''' same way as a click.
     ''' </summary>
     Private Sub rbnObjCheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim rb As RadioButton = DirectCast(sender, RadioButton)
-        If rb.Checked AndAlso rb.Focused Then
+        If sender.Checked AndAlso sender.Focused Then
             rbnObjMouseUp(sender, Nothing)
         End If
     End Sub
@@ -127,7 +126,7 @@ Public Class FrmViewOption
     ''' so only one option in the dialog stays checked.
     ''' </summary>
     Private Sub rbnObjMouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        If Not DirectCast(sender, RadioButton).Checked Then Exit Sub
+        If Not sender.Checked Then Exit Sub
         For Each t As Windows.Forms.TabPage In tcViewOption.TabPages
             For Each o As Object In t.Controls
                 ' The test compares exact type names, so it matches RadioButton only, not a

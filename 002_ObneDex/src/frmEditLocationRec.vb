@@ -356,11 +356,11 @@ Public Class frmEditLocationRec
         'Sign the location in the array
         Dim TP As CSS.PlaceProperties = New CSS.PlaceProperties
         ' Val reads the numeric fields as GetTP does, so non-numeric text becomes 0 here.
-        TP.nLongitude = CSng(Val(TxtLongitude.Text))
-        TP.nLatitude = CSng(Val(TxtLatitude.Text))
+        TP.nLongitude = Val(TxtLongitude.Text)
+        TP.nLatitude = Val(TxtLatitude.Text)
         TP.HebName = txtHebrewName.Text
         TP.EngName = txtEnglishName.Text
-        TP.nTimeZone = CSng(Val(txtTimeZone.Text))
+        TP.nTimeZone = Val(txtTimeZone.Text)
         TP.iHeight = Val(TxtPlaceHeight.Text)
         TP.Seconds_addition_to_Sunrise = TxtSecondAdditionSunrise.Text
         TP.Seconds_addition_to_Sunset = TxtSecondAdditionSunset.Text

@@ -63,7 +63,7 @@ Public Class ucYearlyCal
 
         ' Two extra cell widths are kept for the month caption. Example: a 1121-pixel panel gives
         ' 1121 / 39 = 28.7, stored as 28.
-        recWidth = CInt(Math.Floor(ppWidth / (ColsCount + 2)))
+        recWidth = Math.Floor(ppWidth / (ColsCount + 2))
 
         Dim wdRowsCount As Int16 = 13
 
