@@ -422,8 +422,10 @@ Public Class FrmEditZmanimTable
             cmbSpecialDay.DataBindings.Clear()
             cmbSpecialDay.DataBindings.Add(New Binding("SelectedIndex", frmMain.DtZmanim, "Special_Day", True, dum))
 
-            ' The handlers are Shared and reach the form through its default instance. Every call
-            ' adds them again. Repeated handlers only set the flag and refresh the title again.
+            ' The handlers are Shared and reach the form through its default instance. They are
+            ' removed first, so each call leaves one subscription.
+            RemoveHandler frmMain.DtZmanim.RowChanged, AddressOf OnRowChanged
+            RemoveHandler frmMain.DtZmanim.RowDeleted, AddressOf OnRowDeleted
             AddHandler frmMain.DtZmanim.RowChanged, AddressOf OnRowChanged
             AddHandler frmMain.DtZmanim.RowDeleted, AddressOf OnRowDeleted
             txtTableName.Text = frmMain.DtZmanim.TableName

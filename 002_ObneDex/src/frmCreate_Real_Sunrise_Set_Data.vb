@@ -418,6 +418,8 @@ Public Class frmCreate_Real_Sunrise_Set_Data
     End Sub
     Private Sub RefreshBinding()
 
+        RemoveHandler DtSunRiseOrSetData.RowChanged, AddressOf OnRowChanged
+        RemoveHandler DtSunRiseOrSetData.RowDeleted, AddressOf OnRowDeleted
         AddHandler DtSunRiseOrSetData.RowChanged, AddressOf OnRowChanged
         AddHandler DtSunRiseOrSetData.RowDeleted, AddressOf OnRowDeleted
 

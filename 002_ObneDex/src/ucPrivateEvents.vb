@@ -247,8 +247,9 @@ Public Class ucPrivateEvents
             chkPictureEnable.DataBindings.Clear()
             chkPictureEnable.DataBindings.Add(New Binding("Checked", dvEvents, "DisPlayPicture", True, updatemode))
 
-            ' Every call adds one more subscription to the same table. The handlers only raise the
-            ' changed flag, so repeats just set it again.
+            ' The handlers are removed first, so each call leaves one subscription to the table.
+            RemoveHandler modDllPublics.DtPrivateEvents.RowChanged, AddressOf OnRowChanged
+            RemoveHandler modDllPublics.DtPrivateEvents.RowDeleted, AddressOf OnRowDeleted
             AddHandler modDllPublics.DtPrivateEvents.RowChanged, AddressOf OnRowChanged
             AddHandler modDllPublics.DtPrivateEvents.RowDeleted, AddressOf OnRowDeleted
         Catch ex As Exception
