@@ -829,6 +829,8 @@ Public Class ucMonthlyCal_A
         If sender.Focused Then
             Dim SelCivilDate As CSS.Civil_Date = MyCivilDate
             SelCivilDate.Year = cmbLyear.SelectedIndex - 3760
+            Dim MaxDay As Short = ModCivilDate.MonthDays(SelCivilDate.Year, SelCivilDate.Month)
+            If SelCivilDate.Day > MaxDay Then SelCivilDate.Day = MaxDay
             RaiseEvent CivilDate_Changed(SelCivilDate, Me.Name)
 
         End If
