@@ -858,6 +858,7 @@ Public Class ucYearlyCal
         sf.Alignment = StringAlignment.Center
         sf.FormatFlags = StringFormatFlags.DirectionRightToLeft
 
+        Dim WhiteBrush As New SolidBrush(Color.White)
         Dim ctr As Short
         For ctr = 0 To ColsCount - 1
             ' Headers line up with the row-0 cells, so they match the grid only after
@@ -869,9 +870,7 @@ Public Class ucYearlyCal
             Dim WeekDayIndex As Int16 = ctr Mod 7
 
             ' Text is bottom-aligned in the strip, 2 px low.
-            Using brs As New SolidBrush(Color.White)
-                e.Graphics.DrawString(" " & arrWeekdays(WeekDayIndex), fnt, brs, New PointF(txtX + cellWidth / 2, 2 + pctWeekDays.Height - txtSize.Height), sf)
-            End Using
+            e.Graphics.DrawString(" " & arrWeekdays(WeekDayIndex), fnt, WhiteBrush, New PointF(txtX + cellWidth / 2, 2 + pctWeekDays.Height - txtSize.Height), sf)
 
             Dim cellStrokeColor As Color
             cellStrokeColor = Color.FromArgb(100, 126, 154)
@@ -884,6 +883,7 @@ Public Class ucYearlyCal
                 e.Graphics.DrawLine(pn, New Point(txtX, 0), New Point(txtX, pctWeekDays.Height))
             End Using
         Next
+        WhiteBrush.Dispose()
         fnt.Dispose()
         sf.Dispose()
         Exit Sub
