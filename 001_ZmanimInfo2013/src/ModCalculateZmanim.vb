@@ -316,7 +316,11 @@ Public Module ModCalculateZmanim
                     TempMin = 10 ^ 20
                     MinRow = 1
                     For SelDay = 1 To 7
-                        TempJD = CalculateZmanFun(JD + (SelDay) - ToDay, CShort(i), dtZmanim, MasterPlace, dtLocations) - SelDay + 1
+                        TempJD = CalculateZmanFun(JD + (SelDay) - ToDay, CShort(i), dtZmanim, MasterPlace, dtLocations)
+                        ' A day that the row's weekday rule rejects gives the -10^-18 marker and is
+                        ' skipped, so it cannot win the minimum.
+                        If TempJD = -10 ^ -18 Then Continue For
+                        TempJD = TempJD - SelDay + 1
                         ' The strict comparison keeps the first day on a tie.
                         If TempJD < TempMin Then
                             TempMin = TempJD

@@ -580,6 +580,8 @@ jump:
                         tmpDate.Year = tmpDate.Year - 1
                         tmpDate.Month = 12
                     End If
+                    ' The day is kept inside the new month, e.g. 31 March steps to 30 April.
+                    If tmpDate.Day > MonthDays(tmpDate.Year, tmpDate.Month) Then tmpDate.Day = MonthDays(tmpDate.Year, tmpDate.Month)
                     RaiseEvent CivilDate_Changed(tmpDate, Me.Name)
                 Case "Hebrew"
                     ' This updates myHebDate itself, not a copy.
@@ -594,6 +596,7 @@ jump:
                         myHebDate.Year = myHebDate.Year - 1
                         myHebDate.Month = HebMonthsCount(myHebDate.Year)
                     End If
+                    If myHebDate.Day > HebMonthDaysCount(myHebDate.Year, myHebDate.Month) Then myHebDate.Day = HebMonthDaysCount(myHebDate.Year, myHebDate.Month)
                     RaiseEvent CivilDate_Changed(HebDateToCivilDate(myHebDate, myPlace.nTimeZone), Me.Name)
             End Select
 

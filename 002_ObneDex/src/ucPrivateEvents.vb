@@ -283,7 +283,7 @@ Public Class ucPrivateEvents
         tsbSaveAs.Enabled = tmpBool
         tsbSave.Enabled = tmpBool
         tsbOK.Enabled = tmpBool
-        tsbDeleteEvent.Enabled = (modDllPublics.DtPrivateEvents.Rows.Count > 0)
+        tsbDeleteEvent.Enabled = (modDllPublics.DtPrivateEvents.Rows.Count > 0 And lstEvents.SelectedIndex >= 0)
         ' Editing is disabled while nothing is selected.
         pnlLeft.Enabled = lstEvents.SelectedIndex >= 0
         Me.Text = ""
@@ -372,6 +372,9 @@ Public Class ucPrivateEvents
                     Exit Sub
                 End If
                 ModFiles.SaveSimpleDataTable(.FileName, modDllPublics.DtPrivateEvents)
+                ' Cleared first, so the setter does not also save the edits over the file that
+                ' is being saved away from.
+                myFilename = ""
                 prFileName = .FileName
                 prFileChanged = False
                 UpdateTitle()
@@ -486,7 +489,7 @@ Public Class ucPrivateEvents
 
 
         ' Read after setHmonthNames because that clears the month items.
-        Dim HM As String = modDllPublics.DtPrivateEvents.Rows(lstEvents.SelectedIndex).Item("HebMonth")
+        Dim HM As String = dvEvents(BindingContext(dvEvents).Position).Item("HebMonth")
         ' In a leap year a plain "אדר" is replaced by the name of month 6 of that year.
         If (IsLeap(HY) And HM = "אדר") Then
             HM = HebMonthNameHeb(HY, 6, False)
@@ -598,12 +601,14 @@ Public Class ucPrivateEvents
             eee = MsgBox("האירוע הנבחר ימחק!", MsgBoxStyle.YesNo Or MsgBoxStyle.MsgBoxRight Or MsgBoxStyle.MsgBoxRtlReading, lstEvents.Text)
         End If
         If eee <> MsgBoxResult.Yes Then Exit Sub
-        ' Deleted through the view so the index matches the sorted list.
-        dvEvents(lstEvents.SelectedIndex).Delete()
+        ' Deleted through the view so the index matches the sorted list. The binding's position
+        ' is the event shown, which Mono keeps when accepting changes clears the list's selection.
+        Dim Sel As Integer = BindingContext(dvEvents).Position
+        dvEvents(Sel).Delete()
         modDllPublics.DtPrivateEvents.AcceptChanges()
         If lstEvents.Items.Count > 1 Then
             ' From the first item this gives -1, which clears the selection.
-            lstEvents.SelectedIndex = lstEvents.SelectedIndex - 1
+            lstEvents.SelectedIndex = Sel - 1
         End If
         prFileChanged = True
 
@@ -751,7 +756,7 @@ Public Class ucPrivateEvents
     Private Sub txtEventText_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEventText.LostFocus
         ' An empty name becomes "N" plus the index, e.g. index 3 gives "N3".
         If txtEventText.Text.Trim = "" Then
-            DtPrivateEvents.Rows(lstEvents.SelectedIndex).Item("EventText") = "N" & lstEvents.SelectedIndex.ToString
+            dvEvents(BindingContext(dvEvents).Position).Item("EventText") = "N" & BindingContext(dvEvents).Position.ToString
             DtPrivateEvents.AcceptChanges()
             MsgBox("אין להשאיר את האירוע ללא שם", , "שם האירוע")
 

@@ -309,16 +309,17 @@ Public Class ucSelectYear
 
     Public Event CivilDate_Changed(ByVal selCivilDate As CSS.Civil_Date, ByVal ucName As String)
     ''' <summary>
-    ''' Setting Checked from code raises no MouseUp, so the update in conCivilDate does not flip the
+    ''' Setting Checked from code raises no Click, so the update in conCivilDate does not flip the
     ''' sign a second time.
     ''' </summary>
-    Private Sub chkBeforeCount_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chkBeforeCount.MouseUp
+    Private Sub chkBeforeCount_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkBeforeCount.Click
         If chkBeforeCount.Checked = True Then
             myCivilDate.Year = -myCivilDate.Year
         Else
             myCivilDate.Year = Math.Abs(myCivilDate.Year)
 
         End If
+        myHebDate = CivilDateToHebrew_Date(myCivilDate, 0)
         RaiseEvent CivilDate_Changed(myCivilDate, Me.Name)
     End Sub
 
@@ -332,7 +333,7 @@ Public Class ucSelectYear
             Me.SetSizesDataGridView()
             Select Case myCalendarType
                 Case "Civil"
-                    Me.SetYear(myCivilDate.Year)
+                    Me.SetYear(Math.Abs(myCivilDate.Year))
 
                 Case "Hebrew"
                     Me.SetYear(myHebDate.Year)

@@ -71,7 +71,7 @@ Public Class AstronomyTests
         Dim Dt As DataTable = ModCalculateZmanim.CreateNewDtZmanim(False)
         For Each Spec In {"Dawn/-16.1//False|0|0", "Sunrise//-0.833/False|0|0", "Sunrise//-0.833/False|0|3",
                           "Sunset//-0.833/False|-1|0", "Sunset//-0.833/False|0|0", "Nightfall 8.5|0|0",
-                          "Tokatzinski Sunset/0/0/False|0|0", "Nightfall 8.5|0|0|7"}
+                          "Tokatzinski Sunset/0/0/False|0|0", "Nightfall 8.5|0|0|7", "Sunset//-0.833/False|0|0|E"}
             Dim P() As String = Spec.Split("|"c)
             Dim Row As DataRow = ModCalculateZmanim.GetDefaultZmanimRow(Dt, False)
             Row("ZmanName") = "Z" & Dt.Rows.Count
@@ -82,7 +82,9 @@ Public Class AstronomyTests
             Row("SubtractMinutesByPlaceDT") = P(1) = "-1"
             Row("RelativeHoursAddition") = CSng(P(2))
             ' 7: taken on this week's Shabbat.
-            If P.Length > 3 Then Row("Special_Day") = CByte(P(3))
+            If P.Length > 3 AndAlso P(3) <> "E" Then Row("Special_Day") = CByte(P(3))
+            ' E: the earliest of the week's weekdays (Shabbat is rejected).
+            If P.Length > 3 AndAlso P(3) = "E" Then Row("Earliest") = True : Row("Today_Is") = CByte(0)
             Dt.Rows.Add(Row)
         Next
         UTtimeArr = New Double(Dt.Rows.Count - 1) {}
@@ -102,6 +104,8 @@ Public Class AstronomyTests
         Assert.InRange((UTtimeArr(7) - SetT) * 1440, -1.5, 1.5)
         ' 2024-12-19 is a Thursday; the Shabbat row gives Saturday's nightfall.
         Assert.Equal(Ev(JD + 2, -8.5, "Setting"), UTtimeArr(8), 9)
+        ' December sunsets grow later, so the week's earliest weekday sunset is Sunday's.
+        Assert.Equal(Ev(JD - 4, -0.833, "Setting"), UTtimeArr(9), 9)
     End Sub
 
     ' The built-in locations resource, read by ID; an unknown ID falls back to Jerusalem.

@@ -128,6 +128,25 @@ Public Class JobsEventsTests
         Ev.lstEvents.SelectedIndex = 0
         Assert.Single(Answered(Sub() Ev.tsbDeleteEvent.PerformClick()))
         Assert.Equal("Yahrzeit 2", Rows("EventText"))
+        ' The list sorts by date kind, so it shows Daily, Monthly, Yahrzeit 2: the table's 1, 2, 0.
+        Add("Daily", 0)
+        Add("Monthly", 1)
+        DtPrivateEvents.Rows(0)("HebMonth") = "שבט"
+        ' A year picked for the shown event keeps that event's month.
+        Ev.lstEvents.SelectedIndex = 2
+        Ev.cmbHebrwYear.SelectedIndex = 25
+        Assert.Equal("שבט", Ev.cmbHebrwMonth.Text)
+        ' A name left empty is given to the shown event.
+        Ev.lstEvents.SelectedIndex = 0
+        Ev.txtEventText.Focus() : Ev.txtEventText.Text = ""
+        Answered(Sub() Press(Ev, "txtEventText_LostFocus"))
+        Assert.Equal("Yahrzeit 2|N0|Monthly", Rows("EventText"))
+        ' Delete takes the event shown (under Mono accepting the name cleared the list's choice).
+        ' From the first event it clears the choice, and Delete waits for the next one.
+        Answered(Sub() Ev.tsbDeleteEvent.PerformClick())
+        Assert.Equal("Yahrzeit 2|Monthly", Rows("EventText"))
+        Assert.Equal(-1, Ev.lstEvents.SelectedIndex)
+        Assert.False(Ev.tsbDeleteEvent.Enabled)
     End Sub
 
     <Fact>
@@ -180,6 +199,15 @@ Public Class JobsEventsTests
         Assert.True(IO.File.Exists(File("J44b")))
         Assert.Equal(File("J44b"), Ev.prFileName)
         Assert.Equal(0, DtPrivateEvents.Rows.Count)
+        ' Save As writes the edits to the new file and leaves the old one as it was saved.
+        Add("Gong", 0)
+        IO.File.Delete(File("J44c"))
+        Answered(Sub() Press(Ev, "tsbSaveAs_Click"), Sub(f)
+                                                        f.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "J44b.Events").Text = "J44c.Events"
+                                                        CType(f.AcceptButton, Button).PerformClick()
+                                                    End Sub)
+        Assert.Equal(0, OpenPrivateEventsTable(File("J44b")).Rows.Count)
+        Assert.Equal("Gong", OpenPrivateEventsTable(File("J44c")).Rows(0)("EventText"))
     End Sub
 
     <Fact>

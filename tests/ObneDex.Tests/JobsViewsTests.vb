@@ -147,6 +147,17 @@ Public Class JobsViewsTests
         Main.ucMonthlyCal1.CivilDate_Changed_Sub(CivilDate(2013, 4, 20, 0), "")
         Assert.Equal(20, Main.ConCivilDate.Day)
         Assert.Equal(10.0, Main.ConCivilDate.Hours, 3)
+        ' The next month keeps the day inside it: 31 March gives 30 April, and 30 Tishrei 5773
+        ' gives 29 Cheshvan (14 Nov 2012), not the 1st of the month after.
+        Main.conPeriod = 2
+        For Each M In {("Civil", CivilDate(2013, 3, 31, 10), "2013-04-30"), ("Hebrew", CivilDate(2012, 10, 16, 10), "2012-11-14")}
+            Main.conCalendarType = M.Item1
+            Main.ConCivilDate = M.Item2
+            Press(Main.ucMonthlyCal1, "All_buttons_Click", "ucBtnLeft")
+            With Main.ConCivilDate
+                Assert.Equal(M.Item3, $"{ .Year}-{ .Month:00}-{ .Day:00}")
+            End With
+        Next
     End Sub
 
     <Fact>
@@ -163,6 +174,26 @@ Public Class JobsViewsTests
         Pick(Main.Dtp1)
         Main.Dtp1.Value = New Date(2000, 1, 1, 15, 30, 0)
         Assert.Contains("02/06/2013 15:30", Main.ucDailyCal1.ucTables1.LblTitle.Text)
+    End Sub
+
+    ' The year picker, which no view hosts yet, with a civil year before the count.
+    <Fact>
+    Public Sub SelectYearKeepsAYearBeforeTheCount()
+        Using Host As New Form, Y As New ucSelectYear
+            Host.Controls.Add(Y)
+            Host.Show()
+            Y.Visible = False
+            Y.conCivilDate = CivilDate(-500, 1, 1, 0)
+            Y.Visible = True
+            ' Each row's white cell is its digit plus one.
+            Dim Digits = Enumerable.Range(0, 4).Select(Function(r) Enumerable.Range(0, 12).First(Function(c) Y.DataGridView1.Item(c, r).Style.BackColor = Drawing.Color.White) - 1)
+            Assert.Equal("0500", String.Concat(Digits))
+            ' The space key unticks the box: the year is in the count again, with its Hebrew date.
+            Press(Y.chkBeforeCount, "OnKeyUp", New KeyEventArgs(Keys.Space))
+            Assert.Equal(500, Y.conCivilDate.Year)
+            Dim Heb As Hebrew_Date = GetType(ucSelectYear).GetField("myHebDate", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Y)
+            Assert.Equal(CivilDateToHebrew_Date(Y.conCivilDate, 0).Year, Heb.Year)
+        End Using
     End Sub
 
 End Class
